@@ -1,0 +1,365 @@
+Option Strict Off
+Option Explicit On
+
+Imports cspEMRJiwon.cJHClass
+Imports cspModCommon.modCommon
+Imports cspModComRecord.modComRecord
+Imports cspModComSpread.modComSpread
+Imports MySql.Data.MySqlClient
+Imports cspEMRJiwon.modJFunction
+Imports cspModComSpread
+
+Partial Public Class frmExamInterface
+    Inherits DevComponents.DotNetBar.OfficeForm
+    Dim User As String
+    Dim CHTABLE As String
+
+    ''' <summary>
+    ''' Nothing becomes an empty string before escaping. Callers still wrap the result in quotes.
+    ''' </summary>
+    Private Shared Function EscapeSql(ByVal value As String) As String
+        Return MySqlHelper.EscapeString(If(value, ""))
+    End Function
+
+    ''' <summary>
+    ''' For visit date Ymd, each category's order rows are grouped by sebugubun. A matching entry is
+    ''' created or refreshed in its gd table, and the orders are linked back to it through
+    ''' ch_gdauto.
+    ''' </summary>
+    Private Sub gdSave(ByVal Ymd As String, ByVal JrAuto As Double)
+        Dim strSql As String = ""
+        Dim idx As Integer
+        Dim whatGd As String
+        Dim gdJrauto As Double
+        ' Only categories 01 to 05 and 09 are processed. Each Gubun maps to table gd01 to gd05 or
+        ' gd09 through whatGd.
+        For idx = 1 To 9
+            If idx >= 6 And idx <> 9 Then Continue For
+            ' Format yields "01" to "09". The value holds only digits, so it is concatenated
+            ' unescaped.
+            Dim Gubun As String = Format(idx, "00")
+            whatGd = "gd" & Gubun
+            ' Category 09 takes its order rows from breport instead of CHTABLE. The later
+            ' link-back updates still target CHTABLE.
+            If idx = 9 Then
+                strSql = "
+SELECT DISTINCT bre_gdauto AS gdauto,  bre_sebugubun AS sebugubun FROM breport 
+WHERE bre_saup = '" & EscapeSql(exR.Saup) & "' 
+AND bre_weibgu = '" & EscapeSql(exR.Weibgu) & "' 
+AND bre_chart = '" & EscapeSql(exR.Chart) & "' 
+AND bre_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' 
+AND bre_ymd = '" & EscapeSql(Ymd) & "' 
+AND bre_gubun = '" & Gubun & "' 
+AND bre_dc <> '1' "
+                ' When the site setting kSetup10 is "M", every lookup and update also matches on
+                ' Jinchal. This keeps entries from different Jinchal values on the same date
+                ' apart.
+                If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                    strSql = strSql & " AND bre_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                End If
+                strSql = strSql & " ORDER BY bre_gubun ASC, bre_sebugubun ASC, bre_gdauto ASC "
+
+
+            Else
+                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                    strSql = " SELECT DISTINCT ch_gdauto AS gdauto, ch_sebugubun AS sebugubun, ch_sutakchk AS chjupchk FROM " & CHTABLE
+                Else
+                    strSql = " SELECT DISTINCT ch_gdauto AS gdauto, ch_sebugubun AS sebugubun FROM " & CHTABLE
+                End If
+                strSql = strSql & " 
+WHERE ch_saup = '" & EscapeSql(exR.Saup) & "' 
+AND ch_weibgu = '" & EscapeSql(exR.Weibgu) & "' 
+AND ch_chart = '" & EscapeSql(exR.Chart) & "' 
+AND ch_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' 
+AND ch_ymd = '" & EscapeSql(Ymd) & "' 
+AND ch_gubun = '" & Gubun & "' 
+AND ch_dc <> '1' "
+                If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                    strSql = strSql & " AND ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                End If
+                strSql = strSql & " ORDER BY ch_gubun ASC, ch_sebugubun ASC, ch_gdauto ASC "
+
+            End If
+            Dim dt As DataTable = My_SELECT(myCon, strSql, WSREC.DBDir)
+            ' A category with no order rows for this visit is skipped.
+            If dt.Rows.Count > 0 Then
+                For Each Row As DataRow In dt.Rows
+                    gdJrauto = Row("gdAuto")
+                    Dim sutakChk As String = "0"
+                    ' sutakChk stays "0" unless the split is active, so the later filters then use
+                    ' ch_sutakchk <> '1'.
+                    If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                        sutakChk = Trim(Row("chJupchk") & "")
+                    End If
+                    ' gdRecord is used as a value type here, since its members are set right after
+                    ' assigning Nothing. Resetting it per row keeps .Auto and the other fields
+                    ' from carrying over to the next order.
+                    Dim GdRe_SREC As gdRecord = Nothing
+                    With GdRe_SREC
+                        .jrAuto = JrAuto
+                        .Saup = Microsoft.VisualBasic.Trim(exR.Saup)
+                        .Weibgu = Microsoft.VisualBasic.Trim(exR.Weibgu)
+                        .Chart = Microsoft.VisualBasic.Trim(exR.Chart)
+                        .Yuhyung = Microsoft.VisualBasic.Trim(exR.Yuhyung)
+                        .Jinchal = Microsoft.VisualBasic.Trim(exR.Jinchal)
+                        ' Time is the current clock as HHmm, for example "1405".
+                        .Time = Format(Now, "HHmm")
+                        .Ymd = Microsoft.VisualBasic.Trim(Ymd)
+                        .Gubun = Microsoft.VisualBasic.Trim(Gubun)
+                        .sebuGubun = Trim(Row("SebuGubun") & "")
+                        .Chk = "0"
+                        .Jupymd = ""
+                        .jupTime = ""
+                        .jupChk = "0"
+                        .Cymd = ""
+                        .cTime = ""
+                        .Suname = Microsoft.VisualBasic.Trim(exR.Suname)
+                        .Jumin = Microsoft.VisualBasic.Trim(exR.Jumin)
+                        ' The first six Jumin characters are prefixed with a century chosen by the
+                        ' seventh, giving eight characters. For example, "850312" with a seventh
+                        ' digit of 1 becomes "19850312".
+                        Dim birthday As String = Microsoft.VisualBasic.Left(exR.Jumin, 6)
+                        Select Case Microsoft.VisualBasic.Mid(exR.Jumin, 7, 1)
+                            Case "9", "0"
+                                birthday = "18" & birthday
+                            Case "3", "4"
+                                birthday = "20" & birthday
+                            Case "5", "6", "7", "8"
+                                ' This is a string compare of the six-character value against the
+                                ' visit's yyMM. With Ymd "20240115", "050312" is less than "2401"
+                                ' and gets "20", while "850312" gets "19".
+                                If Trim(birthday) <= Mid(Ymd, 3, 4) Then
+                                    birthday = "20" & birthday
+                                Else
+                                    birthday = "19" & birthday
+                                End If
+                            Case Else
+                                birthday = "19" & birthday
+                        End Select
+                        .Sex = Microsoft.VisualBasic.Trim(exR.Sex)
+                        .Nai = exR.Age
+                        .bsCode = ""
+                        .erChk = "0"
+                        .spChk = "0"
+                        .snChk = "0"
+                        .teChk = "0"
+                        .okChk = "0"
+                        .Chamgo = ""
+                        .jinryoChk = "0"
+                        .Username = Trim(User)
+                        .jUsername = ""
+                        .cUsername = ""
+                        .Etc1 = ""
+                        .Etc2 = ""
+                        .Etc3 = ""
+                        .Etc4 = ""
+                        .Etc5 = ""
+                        .Dc = "0"
+                        .Etc6 = ""
+                        .Etc7 = ""
+                        .Etc8 = ""
+                        .Etc9 = ""
+                        .Etc10 = ""
+                        ' jupChk starts stamped with the visit date, the current HHmm and the user
+                        ' for every category except 03. Category 05 is stamped only when SanjaeYn
+                        ' is false. Otherwise it stays "0" with empty date, time and user.
+                        If Trim(.Gubun) = "05" Then
+                            If WSREC.SanjaeYn = False Then
+                                .jupChk = "1"
+                                .Jupymd = Trim(Ymd)
+                                .jupTime = Format(Now, "HHmm")
+                                .jUsername = Trim(User)
+                            End If
+                        Else
+                            If Trim(.Gubun) <> "03" Then
+                                .jupChk = "1"
+                                .Jupymd = Trim(Ymd)
+                                .jupTime = Format(Now, "HHmm")
+                                .jUsername = Trim(User)
+                            End If
+                        End If
+                        strSql = " SELECT gd_auto, gd_chamgo, gd_chk, gd_okchk, gd_jupchk, gd_etc10 FROM " & whatGd & " "
+                        strSql = strSql & " WHERE gd_saup = '" & EscapeSql(exR.Saup) & "' "
+                        strSql = strSql & " AND gd_weibgu = '" & EscapeSql(exR.Weibgu) & "' "
+                        strSql = strSql & " AND gd_chart = '" & EscapeSql(exR.Chart) & "' "
+                        strSql = strSql & " AND gd_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' "
+                        If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                            strSql = strSql & " AND gd_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                        End If
+                        strSql = strSql & " AND gd_ymd = '" & EscapeSql(Ymd) & "' "
+                        strSql = strSql & " AND gd_gubun = '" & EscapeSql(.Gubun) & "' "
+                        strSql = strSql & " AND gd_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                        ' With the sutakchk split active, orders with sutakchk "1" and all others
+                        ' get separate entries for the same sebugubun. The link-back filters
+                        ' repeat the same split.
+                        If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                            strSql = strSql & " AND gd_jupchk = '" & EscapeSql(sutakChk) & "' "
+                        End If
+                        strSql = strSql & " AND gd_dc <> '1' "
+                        Dim dtgd As DataTable = My_SELECT(myCon, strSql, WSREC.DBDir)
+                        If dtgd.Rows.Count = 0 Then
+                            ' gd_auto is passed as NULL, so the auto-increment assigns a new key
+                            ' and this acts as an insert.
+                            strSql = " REPLACE INTO " & whatGd & " "
+                            strSql = strSql & " ( gd_auto, gd_jrauto, gd_saup, gd_weibgu, gd_chart, gd_yuhyung, gd_jinchal, gd_ymd, gd_time, gd_gubun, gd_sebugubun, gd_chk, gd_jupymd, "
+                            strSql = strSql & " gd_juptime, gd_jupchk, gd_cymd, gd_ctime, gd_suname, gd_jumin, gd_birthday, gd_sex, gd_nai, gd_bscode, gd_erchk, gd_spchk, gd_snchk, "
+                            strSql = strSql & " gd_techk, gd_okchk, gd_chamgo, gd_jinryochk, gd_username, gd_jusername, gd_cusername, gd_etc1, gd_etc2, gd_etc3, gd_etc4, gd_etc5, gd_dc, "
+                            strSql = strSql & " gd_progress, gd_progressrtf, gd_indate, gd_acdate, gd_opdate, gd_acuser, gd_opuser, gd_acsign, gd_opsign, gd_accert, gd_opcert, gd_etc6, "
+                            strSql = strSql & " gd_etc7, gd_etc8, gd_etc9, gd_etc10 ) "
+                            strSql = strSql & " VALUES ( "
+                            strSql = strSql & " NULL, " & .jrAuto & ", '" & EscapeSql(.Saup) & "', '" & EscapeSql(.Weibgu) & "', '" & EscapeSql(.Chart) & "', '" & EscapeSql(.Yuhyung) & "', '" & EscapeSql(.Jinchal) & "', '" & EscapeSql(.Ymd) & "', "
+                            strSql = strSql & " '" & EscapeSql(.Time) & "', '" & EscapeSql(.Gubun) & "', '" & EscapeSql(.sebuGubun) & "', '" & EscapeSql(.Chk) & "', '" & EscapeSql(.Jupymd) & "', '" & EscapeSql(.jupTime) & "', '" & EscapeSql(.jupChk) & "', "
+                            ' gd_jumin is written empty. Only the derived birthday is stored.
+                            strSql = strSql & " '" & EscapeSql(.Cymd) & "', '" & EscapeSql(.cTime) & "', '" & EscapeSql(.Suname) & "', '', '" & EscapeSql(birthday) & "', '" & EscapeSql(.Sex) & "', "
+                            strSql = strSql & " '" & EscapeSql(.Nai) & "', '" & EscapeSql(.bsCode) & "', '" & EscapeSql(.erChk) & "', '" & EscapeSql(.spChk) & "', '" & EscapeSql(.snChk) & "', '" & EscapeSql(.teChk) & "', '" & EscapeSql(.okChk) & "', "
+                            strSql = strSql & " '" & EscapeSql(.Chamgo) & "', '" & EscapeSql(.jinryoChk) & "', '" & EscapeSql(.Username) & "', '" & EscapeSql(.jUsername) & "', '" & EscapeSql(.cUsername) & "', '" & EscapeSql(.Etc1) & "', '" & EscapeSql(.Etc2) & "', "
+                            ' gd_indate takes the server clock as a 14-digit yyyyMMddHHmmss
+                            ' string.
+                            strSql = strSql & " '" & EscapeSql(.Etc3) & "', '" & EscapeSql(.Etc4) & "', '" & EscapeSql(.Etc5) & "', '0', '', '', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '', '', NULL, NULL, '', '', '', "
+                            strSql = strSql & " '', '', '', '0' ) "
+                            ' .Auto must hold the new entry's key after this call. It is written
+                            ' into ch_gdauto just below.
+                            My_EXECUTE(myCon, strSql, WSREC.DBDir, .Auto)
+                            ' This links every matching, non-cancelled order with the same
+                            ' sebugubun to the entry, not only the row being read.
+                            strSql = " UPDATE " & CHTABLE & " SET "
+                            strSql = strSql & " ch_gdauto = " & .Auto & ", "
+                            strSql = strSql & " ch_weibgu = '" & EscapeSql(exR.Weibgu) & "', "
+                            strSql = strSql & " ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                            strSql = strSql & " WHERE ch_saup = '" & EscapeSql(exR.Saup) & "' "
+                            strSql = strSql & " AND ch_weibgu = '" & EscapeSql(exR.Weibgu) & "' "
+                            strSql = strSql & " AND ch_chart = '" & EscapeSql(exR.Chart) & "' "
+                            strSql = strSql & " AND ch_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' "
+                            If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                                strSql = strSql & " AND ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                            End If
+                            strSql = strSql & " AND ch_ymd = '" & EscapeSql(Ymd) & "' "
+                            strSql = strSql & " AND ch_gubun = '" & EscapeSql(.Gubun) & "' "
+                            strSql = strSql & " AND ch_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                            If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                                If Trim(sutakChk) = "1" Then
+                                    strSql = strSql & " AND ch_sutakchk = '1' "
+                                Else
+                                    strSql = strSql & " AND ch_sutakchk <> '1' "
+                                End If
+                            End If
+                            strSql = strSql & " AND ch_dc <> '1' "
+                            Call My_EXECUTE(myCon, strSql, WSREC.DBDir)
+                        Else
+                            ' Only the first matching entry is used.
+                            Dim gdRow As DataRow = dtgd.Rows(0)
+                            .Auto = gdRow("gd_auto")
+                            Dim chamgochk As String
+                            Dim okchk As String
+                            Dim jupchk As String
+                            chamgochk = Trim(gdRow.Item("gd_chk") & "")
+                            okchk = Trim(gdRow.Item("gd_okchk") & "")
+                            jupchk = Trim(gdRow.Item("gd_jupchk") & "")
+                            ' An existing entry is refreshed and re-linked only when this order
+                            ' row has no entry key yet (gdauto 0). Rows already linked to an entry
+                            ' cause no write at all.
+                            If gdJrauto = 0 Then
+                                ' A gd_chk of "1" falls back to "0" and a gd_okchk of "2" falls
+                                ' back to "1". Other stored values are written back unchanged.
+                                If Trim(chamgochk) = "1" Then chamgochk = "0"
+                                If Trim(okchk) = "2" Then okchk = "1"
+                                Select Case .Gubun
+                                    Case "01", "02"
+                                        If Trim(okchk) = "2" Then
+                                            okchk = "1"
+                                        End If
+                                    Case "03"
+                                        If Trim(okchk) = "2" Then
+                                            okchk = "1"
+                                        End If
+                                        ' For category 03, a gd_jupchk of "2" also falls back to
+                                        ' "1".
+                                        If Trim(jupchk) = "2" Then
+                                            jupchk = "1"
+                                        End If
+                                    Case "05"
+                                        ' When SanjaeYn is on, a category 05 entry's jupchk is
+                                        ' reset to "0" on every refresh.
+                                        If WSREC.SanjaeYn = True Then
+                                            jupchk = "0"
+                                        End If
+                                End Select
+                                .Etc10 = Trim(gdRow.Item("gd_etc10") & "")
+                                ' gd_etc10 is folded to two states. "1" or "2" become "1", and
+                                ' anything else, including empty, becomes "0".
+                                Select Case Trim(.Etc10)
+                                    Case "1", "2"
+                                        .Etc10 = "1"
+                                    Case Else
+                                        .Etc10 = "0"
+                                End Select
+                                strSql = " UPDATE " & whatGd & " SET "
+                                ' The entry is repointed to the current JrAuto, and the patient
+                                ' details are overwritten with current values.
+                                strSql = strSql & " gd_jrauto = " & .jrAuto & ", "
+                                strSql = strSql & " gd_weibgu = '" & EscapeSql(.Weibgu) & "', "
+                                strSql = strSql & " gd_jinchal = '" & EscapeSql(.Jinchal) & "', "
+                                strSql = strSql & " gd_sebugubun = '" & EscapeSql(.sebuGubun) & "', "
+                                strSql = strSql & " gd_chk = '" & EscapeSql(chamgochk) & "', "
+                                strSql = strSql & " gd_okchk = '" & EscapeSql(okchk) & "', "
+                                strSql = strSql & " gd_jupchk = '" & EscapeSql(jupchk) & "', "
+                                strSql = strSql & " gd_bscode = '" & EscapeSql(.bsCode) & "', "
+                                strSql = strSql & " gd_spchk = '" & EscapeSql(.spChk) & "', "
+                                strSql = strSql & " gd_techk = '" & EscapeSql(.teChk) & "', "
+                                strSql = strSql & " gd_username = '" & EscapeSql(.Username) & "', "
+                                strSql = strSql & " gd_suname = '" & EscapeSql(.Suname) & "', "
+                                strSql = strSql & " gd_sex = '" & EscapeSql(.Sex) & "', "
+                                strSql = strSql & " gd_nai = '" & EscapeSql(.Nai) & "', "
+                                strSql = strSql & " gd_birthday = '" & EscapeSql(birthday) & "', "
+                                strSql = strSql & " gd_bscode = '" & EscapeSql(.bsCode) & "', "
+                                ' gd_etc10 is rewritten only when gd_chk ends up "0". Any other
+                                ' gd_chk value keeps the stored etc10.
+                                If Trim(chamgochk) = "0" Then
+                                    strSql = strSql & " gd_etc10 = '" & EscapeSql(.Etc10) & "', "
+                                End If
+                                ' This must stay the last SET item, because it carries no trailing
+                                ' comma before WHERE.
+                                strSql = strSql & " gd_etc5 = '' "
+                                strSql = strSql & " WHERE gd_auto = " & .Auto & " "
+                                Call My_EXECUTE(myCon, strSql, WSREC.DBDir)
+                                strSql = " UPDATE " & CHTABLE & " SET "
+                                strSql = strSql & " ch_gdauto = " & .Auto & ", "
+                                strSql = strSql & " ch_weibgu = '" & EscapeSql(.Weibgu) & "', "
+                                strSql = strSql & " ch_jinchal = '" & EscapeSql(.Jinchal) & "' "
+                                strSql = strSql & " WHERE ch_saup = '" & EscapeSql(.Saup) & "' "
+                                strSql = strSql & " AND ch_weibgu = '" & EscapeSql(.Weibgu) & "' "
+                                strSql = strSql & " AND ch_chart = '" & EscapeSql(.Chart) & "' "
+                                strSql = strSql & " AND ch_yuhyung = '" & EscapeSql(.Yuhyung) & "' "
+                                If UCase(Trim(WKSREC(.Saup).kSetup10)) = "M" Then
+                                    strSql = strSql & " AND ch_jinchal = '" & EscapeSql(.Jinchal) & "' "
+                                End If
+                                strSql = strSql & " AND ch_ymd = '" & EscapeSql(.Ymd) & "' "
+                                strSql = strSql & " AND ch_gubun = '" & EscapeSql(.Gubun) & "' "
+                                strSql = strSql & " AND ch_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                                    If Trim(sutakChk) = "1" Then
+                                        strSql = strSql & " AND ch_sutakchk = '1' "
+                                    Else
+                                        strSql = strSql & " AND ch_sutakchk <> '1' "
+                                    End If
+                                End If
+                                strSql = strSql & " AND ch_dc <> '1' "
+                                Call My_EXECUTE(myCon, strSql, WSREC.DBDir)
+                                ' Only category 03 is passed on, and only on the refresh path,
+                                ' never after a new insert. The record holds the defaults set
+                                ' above, not the gd_chk, okchk and jupchk values just written.
+                                If Trim(.Gubun) = "03" Then
+                                    InterfaceUpdate(GdRe_SREC)
+                                End If
+                            End If
+                        End If
+                        dtgd.Dispose()
+                    End With
+                Next
+            End If
+            dt.Dispose()
+        Next
+    End Sub
+
+
+End Class
