@@ -1,13 +1,13 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspEMRJiwon.cJHClass
-Imports cspModCommon.modCommon
-Imports cspModComRecord.modComRecord
-Imports cspModComSpread.modComSpread
+Imports pelnodexEMRJiwon.cJHClass
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComRecord.modComRecord
+Imports pelnodexModComSpread.modComSpread
 Imports MySql.Data.MySqlClient
-Imports cspEMRJiwon.modJFunction
-Imports cspModComSpread
+Imports pelnodexEMRJiwon.modJFunction
+Imports pelnodexModComSpread
 
 Partial Public Class frmExamInterface
     Inherits DevComponents.DotNetBar.OfficeForm

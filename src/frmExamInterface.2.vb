@@ -65,7 +65,7 @@ Partial Public Class frmExamInterface
         sql = " REPLACE INTO wj "
         sql &= " (wj_auto, wj_chart, wj_suname, wj_csuname, wj_jumin, " +
                If(Trim(esR.injukInfo) = "1",
-                  " wj_tel, wj_post, wj_bunji, " +
+                  " wj_tel, wj_post, wj_juso, wj_bunji, " +
                   " wj_hptel, wj_email, ", "")
         sql &= "  wj_gongje , wj_fymd, wj_lymd, wj_chamgo, wj_kwamok, wj_jinchal, " +
                " wj_xray, wj_ibdc, wj_wedc, wj_mansung, wj_username, wj_hanbang, wj_etc1, wj_etc2, wj_etc3, " +
@@ -74,7 +74,7 @@ Partial Public Class frmExamInterface
         sql += " NULL, '" & Chart & "' , '" & SqlText(pinR.patNam) & "', '" & SqlText(pinR.patNam) & "', " & Encryptsql(pinR.resNum) & " , " +
                If(Trim(esR.injukInfo) = "1",
                   " '" & SqlText(pinR.phnNum) & "', '" & SqlText(pinR.zipCod) & "',  " &
-                  " '" & SqlText(pinR.dtlAdr) & "', ' ' " & vbCrLf &
+                  " '" & SqlText(pinR.dtlAdr) & "', ' ', " & vbCrLf &
                   "  '" & SqlText(pinR.hpnNum) & "', '" & SqlText(pinR.emlAdr) & "', ", "")
         sql += " '', '" & SqlText(Ymd) & "', '" & SqlText(Ymd) & "', '" & SqlText(esR.Chamgo) & "', '" & SqlText(Kwamok) & "', " & vbCrLf &
                   " '" & SqlText(Jinchal) & "' , '" & Injong & "' , ' ' , ' ' , ' ' ,   '" & SqlText(User) & "', " & vbCrLf &
@@ -383,6 +383,52 @@ Partial Public Class frmExamInterface
         wYs.Wys2 = hmCode
         wYs.Sutakgu = ""
         wYs.Yoyangno = ""
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Fills wYs from the item code master (ys, its name from yj). False when the code is unknown or
+    ''' stopped on Ymd.
+    ''' </summary>
+    Private Function YsCheck(ByVal Code As String, ByVal Ymd As String, ByRef wYs As wysRecord) As Boolean
+        Dim iRs As DataTable = ParamSelect(" SELECT s.*, IFNULL(j.jk_kormyung, '') AS kormyung FROM ys s LEFT JOIN yj j ON j.ys_code = s.ys_code " &
+                                           " WHERE s.ys_code = @p0 AND ( s.ys_jungji = '' OR s.ys_jungji > @p1 ) LIMIT 1 ", WSREC.DBDir, Code, Ymd)
+        If iRs.Rows.Count = 0 Then
+            iRs.Dispose()
+            Return False
+        End If
+        Dim dr As DataRow = iRs.Rows(0)
+        wYs.Code = Code
+        wYs.korMyung = Trim(dr("kormyung") & "")
+        wYs.Yewe = ""
+        wYs.hCode = Trim(dr("ys_hcode") & "")
+        wYs.mCode = Trim(dr("ys_mcode") & "")
+        wYs.buCode = Trim(dr("ys_bucode") & "")
+        wYs.Wys2 = ""
+        wYs.Danga = Val(dr("ys_danga") & "")
+        wYs.Ilto = Trim(dr("ys_ilto") & "")
+        wYs.Yakgu = Trim(dr("ys_yakgu") & "")
+        wYs.Sutakgu = ""
+        wYs.Yoyangno = ""
+        iRs.Dispose()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Fills exjyR for one component of a bundle as ErJYSet does for an order of one of each. False
+    ''' when the code is unknown or stopped.
+    ''' </summary>
+    Private Function ErJyMCSet(ByVal Code As String, ByVal Ymd As String) As Boolean
+        Dim wYs As New wysRecord
+        Dim isMc As Boolean = McCheck(Code, Ymd, wYs)
+        If Not isMc AndAlso Not YsCheck(Code, Ymd, wYs) Then Return False
+        Dim pslR As New modExamStructure.pslInfRecord
+        pslR.odrDay = "1"
+        pslR.odrTms = "1"
+        pslR.odrQty = "1"
+        pslR.spcRem = ""
+        pslR.delFlg = ""
+        ErJYSet(pslR, Ymd, wYs, False)
         Return True
     End Function
 

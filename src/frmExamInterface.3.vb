@@ -5,7 +5,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
 Imports Microsoft.Win32
 Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.modComRecord
+Imports pelnodexModComRecord.modComRecord
 Imports pelnodexModComSpread.modComSpread
 Imports pelnodexVarSetup.modVariable
 Imports pelnodexCalculateStructure.modCalculateStructure

@@ -4,14 +4,6 @@ Imports pelnodexModComRecord
 Partial Public Class frmExamInterface
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    ''' <summary>
-    ''' Appending "" turns Nothing into an empty string before escaping. Only values placed inside
-    ''' quotes are passed through here. Table names and numbers are not.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal Value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(Value & "")
-    End Function
-
     Private Function JySave(ByVal Ymd As String, ByVal Auto As Double, ByVal Dup As Integer, ByVal mcAuto As Integer) As Double
         Dim SqlStr As String
         Dim Sql As Double

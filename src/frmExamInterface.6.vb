@@ -184,7 +184,7 @@ Partial Public Class frmExamInterface
                         If bCodeSearch(pslR.tranAuto) = "03" Then
                             result = LabInterface("1", esR.Saup, pslR.ocmNum, tmpDate, pslR.exmNum, "2", pslR.odrCod)
                         Else
-                            result = PandokResult("1", esR.Saup, pslR.ocmNum, tmpDate, pslR.exmNum, "2", pslR.ocmNum)
+                            result = PandokResult("1", esR.Saup, pslR.ocmNum, tmpDate, pslR.exmNum, "2", pslR.odrCod)
                         End If
 
                         rc = rc + 1

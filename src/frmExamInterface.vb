@@ -446,4 +446,95 @@ Partial Public Class frmExamInterface
         End If
         dt.Dispose()
     End Sub
+
+    ' 검진 오더 접수
+    ''' <summary>
+    ''' Enters the orders of Ymd for the patients that InjukReceive matched to a chart: one visit per
+    ''' patient, then an order line, history, support-room relation and bundle contents per order.
+    ''' </summary>
+    Private Sub OrderReceive(ByVal Ymd As String)
+        TableVariableSet(Ymd)
+        Dim dt = ParamSelect("SELECT * FROM pininf WHERE pinacpdte = @p0 AND pinocmnum <> '' AND pindelflg <> 'D' ORDER BY pinexmnum", "exam", Ymd)
+        For Each dr As DataRow In dt.Rows
+            Dim pinInf As New pinInfRecord
+            pinInf.exmNum = Val(dr("pinexmnum") & "")
+            pinInf.ocmNum = Trim(dr("pinocmnum") & "")
+            pinInf.patNam = Trim(dr("pinpatnam") & "")
+            pinInf.resNum = Replace(Trim(dr("pinresnum") & ""), "-", "")
+            pinInf.insCod = Trim(dr("pininscod") & "")
+            pinInf.jinCod = Trim(dr("pinjincod") & "")
+
+            Dim sql As String = "SELECT * FROM pslinf WHERE pslacpdte = @p0 AND pslexmnum = @p1 AND psldelflg <> 'D' "
+            If chkNotSend.Checked Then sql &= " AND UCASE(psltranflg) <> 'S' "
+            Dim dtPsl = ParamSelect(sql & " ORDER BY pslodrnum", "exam", Ymd, pinInf.exmNum)
+            If dtPsl.Rows.Count = 0 Then Continue For
+
+            ERSet()
+            exR.Chart = pinInf.ocmNum
+            exR.Suname = pinInf.patNam
+            exR.Jumin = pinInf.resNum
+            exR.Sex = sexSeek(exR.Jumin)
+            exR.BirthDay = birthDaySeek1(exR.Jumin)
+            exR.Yuhyung = If(pinInf.insCod = "4", "04", "06")
+            exR.Jinchal = If(esR.jinchalCheck = "1" OrElse pinInf.jinCod = "", esR.Jinchal, pinInf.jinCod)
+            jinchalMyungSeek(exR.Jinchal, Ymd, exR.Kwamok)
+            FindYuhung(exR.Yuhyung)
+            Dim wjAuto As Double = 0
+            FindWjAuto(exR.Chart, wjAuto)
+            If wjAuto = 0 Then Continue For
+
+            JrSave(Ymd)
+            Dim JrAuto As Double = jrAutoSeek(JRTABLE, exR.Saup, exR.Weibgu, exR.Chart, exR.Yuhyung, exR.Jinchal, Ymd)
+            JnSave(Ymd)
+            If esR.JD = "1" Then JinryoDaegiSave(Ymd)
+
+            For Each drPsl As DataRow In dtPsl.Rows
+                Dim pslR As New modExamStructure.pslInfRecord
+                pslR.odrCod = Trim(drPsl("pslodrcod") & "")
+                pslR.odrQty = Trim(drPsl("pslodrqty") & "")
+                pslR.odrTms = Trim(drPsl("pslodrtms") & "")
+                pslR.odrDay = Trim(drPsl("pslodrday") & "")
+                pslR.spcRem = Trim(drPsl("pslspcrem") & "")
+                pslR.delFlg = Trim(drPsl("psldelflg") & "")
+
+                ' A bundle code is taken from mc, any other code from ys.
+                Dim wYs As New wysRecord
+                Dim isMc As Boolean = McCheck(pslR.odrCod, Ymd, wYs)
+                If Not isMc AndAlso Not YsCheck(pslR.odrCod, Ymd, wYs) Then Continue For
+                exjyR = New modExamStructure.examJyRecord
+                ErJYSet(pslR, Ymd, wYs, isMc)
+
+                ' A bundle row and its contents share the bundle row's dup as jy_mcauto.
+                Dim Dup As Integer = MaxDupSeek(JrAuto)
+                Dim mcAuto As Integer = If(exjyR.Gu = "M", Dup, 0)
+                Dim jyAuto As Double = JySave(Ymd, JrAuto, Dup, mcAuto)
+                SySave(Ymd, JrAuto, jyAuto, Dup)
+                If exjyR.Send = "Y" Then RelationSave(JrAuto, jyAuto, Ymd, Dup)
+                If exjyR.Gu = "M" Then McSave(Ymd, pslR.odrCod, Dup, JrAuto, mcAuto)
+
+                SendFlagUpdate(2, Ymd, pinInf.exmNum, pinInf.patNam, pinInf.resNum, exR.Chart, pslR.odrCod, jyAuto)
+            Next
+            dtPsl.Dispose()
+            gdSave(Ymd, JrAuto)
+        Next
+        dt.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Runs a SELECT whose values are the parameters @p0, @p1 … in the given database.
+    ''' </summary>
+    Private Function ParamSelect(ByVal sql As String, ByVal database As String, ByVal ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        If myCon.State <> ConnectionState.Open Then myCon.Open()
+        myCon.ChangeDatabase(database)
+        Using cmd As New MySqlCommand(sql, myCon)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Using da As New MySqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
 End Class

@@ -1,5 +1,5 @@
-Imports cspModCommon.modCommon
-Imports cspModCommon.csCombo
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.csCombo
 Public Class frmExamSetup
     Public motherForm As Object
     Public Function firstSetting() As Boolean
