@@ -32,7 +32,7 @@ Namespace pelnodexModCommon
                 Dim cs As New MySqlConnectionStringBuilder With {
                     .Server = IniValue(ini, "DB", "Server"), .Port = CUInt(Val(IniValue(ini, "DB", "Port"))),
                     .UserID = IniValue(ini, "DB", "User"), .Password = IniValue(ini, "DB", "Password"),
-                    .Database = IniValue(ini, "DB", "Database"), .CharacterSet = "utf8mb4", .SslMode = MySqlSslMode.None,
+                    .Database = IniValue(ini, "DB", "Database"), .CharacterSet = "utf8mb4", .SslMode = MySqlSslMode.Disabled,
                     .AllowUserVariables = True, .ConvertZeroDateTime = True}
                 myCon = New MySqlConnection(cs.ConnectionString)
                 myCon.Open()
