@@ -175,7 +175,7 @@ Partial Public Class frmExamCode
                     .Nam = mcMyung
                     .eleCod = ""
                     Select Case UCase(.codGub)
-                        Case "M" : .subCodNam = mcNameSeek(mcCode)
+                        Case "M" : .subCodNam = mcNameSeek(.labSubCod)
                         ' eleCod is cleared first and then filled through ysNameSeek's ByRef
                         ' parameter with jk_ycode. It stays empty when yj has no match.
                         Case Else : .subCodNam = ysNameSeek(.labSubCod, .eleCod)
@@ -640,7 +640,7 @@ Partial Public Class frmExamCode
             ' Walking from the bottom up keeps the indexes still to be visited valid after
             ' RemoveRows. Only rows from sRow down are checked, and the match ignores case.
             For Row = lRow To sRow Step -1
-                Dim colCode = UCase(Trim(.Cells(Row, .Columns(Choose(ExamIndex + 1, "병원코드", "묶음코드")).Index).Value))
+                Dim colCode = UCase(Trim(.Cells(Row, .Columns(Choose(ExamIndex + 1, "코드", "묶음코드2")).Index).Value))
                 If colCode = UCase(ysCode) Then
                     If nVisible Then
                         sprListHideRow(Row)

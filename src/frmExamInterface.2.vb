@@ -141,7 +141,7 @@ Partial Public Class frmExamInterface
                         ' A grid row matches only on date, exam number, name and resident number
                         ' together. CDbl throws if Num is not numeric. lblChart keeps the last
                         ' matched chart.
-                        If pinR.acpDte = Ymd AndAlso pinR.exmNum = CDbl(Num) AndAlso pinR.patNam = Name AndAlso pinR.resNum = Jumin Then
+                        If pinR.acpDte = Ymd AndAlso pinR.exmNum = CDbl(Num) AndAlso pinR.patNam = Name AndAlso Replace(pinR.resNum, "-", "") = Jumin Then
                             .Cells(i, .Columns("차트번호").Index).Value = Value1
                             lblChart = Value1
                         End If

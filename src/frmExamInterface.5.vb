@@ -113,7 +113,7 @@ Partial Public Class frmExamInterface
             pinOcmNum = Trim(tempTable.Rows(0)("pinocmnum") & "")
             pinjincod = Trim(tempTable.Rows(0)("pinjincod") & "")
 
-            tempYuhyung = Format(Val(pinInsCod), "00") : If tempYuhyung = "05" Then tempYuhyung = "06"
+            tempYuhyung = If(pinInsCod = "4", "04", "06")
 
             query = " UPDATE " & JRTABLE
             query = query & " SET jr_dc ='1'"

@@ -109,7 +109,7 @@ Partial Public Class frmExamInterfaceType2
         If Val(esR.Saup) < 1 Or Val(esR.Saup) > 4 Then Exit Sub
 
         If dtp.ToString("yyyyMMdd") > dtp1.ToString("yyyyMMdd") Then
-            If notAutoAccept = False Then
+            If notAutoAccept = True Then
                 Msg("시작일자가 종료일자보다 큽니다.!!", MessageBoxButtons.OK, 1, "")
             End If
             Exit Sub
@@ -174,7 +174,7 @@ Partial Public Class frmExamInterfaceType2
         End If
 
 
-        Dim rCnt As Integer = -1
+        Dim rCnt As Integer = sprList0.Sheets(0).RowCount - 1
         With sprList0.Sheets(0)
             For Each dR As DataRow In myDt.Rows
 
