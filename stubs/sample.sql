@@ -35,3 +35,26 @@ INSERT INTO wj (wj_chart, wj_suname, wj_csuname, wj_jumin, wj_juso, wj_tel, wj_h
   ('00000002', '김영희', '김영희', AES_ENCRYPT('9002022345678', @k), '서울시 종로구 2', '02-765-4321', '010-8765-4321', '20240101', '20240101', '1', 'F', '19900202');
 INSERT INTO bh (bh_wjauto, bh_chart, bh_chymd, bh_yuhyung, bh_saupkiho, bh_piboname, bh_pibojumin, bh_enctype)
   SELECT wj_auto, wj_chart, '20240101', '06', '00000001', wj_suname, wj_jumin, '1' FROM wj;
+
+-- this month's checkup visits for the type "1" window: a lab order with values and an imaging order
+-- with a reading for 홍길동, a plain order for 김영희 (the monthly tables are made from the templates)
+SET @ym = DATE_FORMAT(NOW(), '%Y%m'), @ymd = DATE_FORMAT(NOW(), '%Y%m%d');
+SET @s = CONCAT('CREATE TABLE IF NOT EXISTS jinryo01.jr', @ym, ' LIKE jinryo01.tpl_jr'); PREPARE st FROM @s; EXECUTE st;
+SET @s = CONCAT('CREATE TABLE IF NOT EXISTS jinryo01.jy', @ym, ' LIKE jinryo01.tpl_jy'); PREPARE st FROM @s; EXECUTE st;
+SET @s = CONCAT('CREATE TABLE IF NOT EXISTS clinic.ch', @ym, ' LIKE clinic.tpl_ch'); PREPARE st FROM @s; EXECUTE st;
+SET @s = CONCAT('CREATE TABLE IF NOT EXISTS clinic.la', @ym, ' LIKE clinic.tpl_la'); PREPARE st FROM @s; EXECUTE st;
+SET @s = CONCAT('INSERT INTO jinryo01.jr', @ym, ' (jr_auto, jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_chojae, jr_time, jr_etc7) VALUES
+  (1, ''01'', ''2'', ''00000001'', ''06'', ''01'', ?, ''1'', ''0930'', ''1''), (2, ''01'', ''2'', ''00000002'', ''06'', ''01'', ?, ''E'', ''1000'', '''')');
+PREPARE st FROM @s; EXECUTE st USING @ymd, @ymd;
+SET @s = CONCAT('INSERT INTO jinryo01.jy', @ym, ' (jy_auto, jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_yscode, jy_myung, jy_bcode, jy_ilto, jy_haesu, jy_chongto) VALUES
+  (1, 1, ''01'', ''2'', ''00000001'', ''06'', ''01'', ?, 1, ''C3710'', ''일반혈액검사'', ''03'', 1, 1, 1),
+  (2, 1, ''01'', ''2'', ''00000001'', ''06'', ''01'', ?, 2, ''HA471'', ''흉부촬영'', ''05'', 1, 1, 1),
+  (3, 2, ''01'', ''2'', ''00000002'', ''06'', ''01'', ?, 1, ''AA154'', ''진찰료'', ''01'', 1, 1, 1)');
+PREPARE st FROM @s; EXECUTE st USING @ymd, @ymd, @ymd;
+SET @s = CONCAT('INSERT INTO clinic.ch', @ym, ' (ch_auto, ch_gdauto, ch_jrauto, ch_jyauto, ch_chart, ch_ymd, ch_gubun, ch_chk, ch_yscode, ch_dup) VALUES
+  (1, 1, 1, 1, ''00000001'', ?, ''03'', ''1'', ''C3710'', 1)');
+PREPARE st FROM @s; EXECUTE st USING @ymd;
+SET @s = CONCAT('INSERT INTO clinic.la', @ym, ' (la_key, la_gdauto, la_chauto, la_subcode, la_values, la_dup, la_chk) VALUES
+  (CONCAT(''01,2,00000001,06,01,'', ?, '',03,01''), 1, 1, ''WBC'', ''6.5'', 1, ''1''), (CONCAT(''01,2,00000001,06,01,'', ?, '',03,01''), 1, 1, ''RBC'', ''4.8'', 2, ''1'')');
+PREPARE st FROM @s; EXECUTE st USING @ymd, @ymd;
+INSERT INTO breport (bre_jrauto, bre_jyauto, bre_chart, bre_ymd, bre_yscode, bre_result, bre_dup) VALUES (1, 2, '00000001', @ymd, 'HA471', '특이소견 없음', 1);
