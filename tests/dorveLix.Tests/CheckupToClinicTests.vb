@@ -267,26 +267,18 @@ Public Class CheckupToClinicTests
     Public Sub Setup_AutoAcceptStartsTimerAtOnce_TypeOneSwitchesWindow_ExitCloses()
         Dim f = Open()
         f.Show()
-        Dim seen As New List(Of String), opened As New List(Of Form), saved As Integer
-        Dim closer As New Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If o Is f Then Continue For
-                                        If Not seen.Contains(o.Name) Then seen.Add(o.Name)
-                                        Dim st = TryCast(o, frmExamSetup)
-                                        If st Is Nothing OrElse st.IsDisposed Then opened.Add(o) : o.Close() : Continue For
-                                        saved += 1
-                                        st.chkAuto.Checked = (saved = 1)
-                                        csCombo.SelectedValue(st.cmbExamType, 0) = If(saved = 1, "0", "1")
-                                        st.cmdExamSetup.PerformClick()
-                                    Next
-                                End Sub
-        closer.Start()
-        f.cmdExamSetup.PerformClick()
-        Assert.True(f.Timer1.Enabled)
-        f.cmdExamSetup.PerformClick()
-        closer.Stop()
-        opened.ForEach(Sub(o) o.Dispose())
+        Dim saved As Integer
+        Dim seen = TestDb.WithWindows(Sub()
+                                          f.cmdExamSetup.PerformClick()
+                                          Assert.True(f.Timer1.Enabled)
+                                          f.cmdExamSetup.PerformClick()
+                                      End Sub, f,
+                                      Sub(st)
+                                          saved += 1
+                                          st.chkAuto.Checked = (saved = 1)
+                                          csCombo.SelectedValue(st.cmbExamType, 0) = If(saved = 1, "0", "1")
+                                          st.cmdExamSetup.PerformClick()
+                                      End Sub)
         Assert.Equal({"frmExamSetup", "frmExamInterfaceType2"}, seen.Concat(TestDb.Messages))
         Assert.False(f.Timer1.Enabled)
         Assert.False(f.Visible)

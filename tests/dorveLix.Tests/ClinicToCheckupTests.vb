@@ -225,23 +225,11 @@ Public Class ClinicToCheckupTests
     <Fact>
     Public Sub SetupChoosingTypeZero_SwitchesWindow_ExitCloses()
         Dim f = Arrange()
-        Dim seen As New List(Of String), opened As New List(Of Form), saved As Boolean
-        Dim closer As New Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If o Is f Then Continue For
-                                        If Not seen.Contains(o.Name) Then seen.Add(o.Name)
-                                        Dim st = TryCast(o, frmExamSetup)
-                                        If st Is Nothing OrElse saved Then opened.Add(o) : o.Close() : Continue For
-                                        saved = True
-                                        csCombo.SelectedValue(st.cmbExamType, 0) = "0"
-                                        st.cmdExamSetup.PerformClick()
-                                    Next
-                                End Sub
-        closer.Start()
-        f.btnExamSetup.PerformClick()
-        closer.Stop()
-        opened.ForEach(Sub(o) o.Dispose()) ' a dialog is not disposed on closing: the next start makes a new window
+        Dim seen = TestDb.WithWindows(AddressOf f.btnExamSetup.PerformClick, f,
+                                      Sub(st)
+                                          csCombo.SelectedValue(st.cmbExamType, 0) = "0"
+                                          st.cmdExamSetup.PerformClick()
+                                      End Sub)
         Assert.Equal({"frmExamSetup", "frmExamInterface"}, seen.Concat(TestDb.Messages))
         Assert.Equal("0", modExamInterface.esR.intfType)
         Assert.True(f.IsDisposed)

@@ -8,18 +8,7 @@ Public Class StartAndSetupTests
 
     ''' <summary>Runs Sub Main as the program starts, closing each window it opens; gives their names.</summary>
     Public Shared Function RunMain() As List(Of String)
-        Dim seen As New List(Of String)
-        Dim closer As New Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If Not seen.Contains(f.Name) Then seen.Add(f.Name)
-                                        f.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        modExamInterface.Main()
-        closer.Stop()
-        Return seen
+        Return TestDb.WithWindows(AddressOf modExamInterface.Main)
     End Function
 
     <Fact>

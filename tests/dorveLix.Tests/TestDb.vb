@@ -74,4 +74,30 @@ Public Module TestDb
         Exec("INSERT INTO clinic.inf_jinchal (jinchal_code, jinchal_fymd, jinchal_doctor, jinchal_kwamok) VALUES ('01', '20000101', '김의사', '내과')")
     End Sub
 
+    ''' <summary>
+    ''' Runs action, which opens windows modally. A timer hands each setup window once to setup, when given,
+    ''' and closes every other window but keep. Gives the names of the windows seen; the closed ones are
+    ''' disposed, as a dialog is not disposed on closing and the next start must make a new window.
+    ''' </summary>
+    Public Function WithWindows(action As Action, Optional keep As Form = Nothing, Optional setup As Action(Of dorveLix.frmExamSetup) = Nothing) As List(Of String)
+        Dim seen As New List(Of String), closed As New List(Of Form), handled As New List(Of Form)
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If o Is keep OrElse handled.Contains(o) Then Continue For
+                                        If Not seen.Contains(o.Name) Then seen.Add(o.Name)
+                                        If setup IsNot Nothing AndAlso TypeOf o Is dorveLix.frmExamSetup Then
+                                            handled.Add(o) : setup(CType(o, dorveLix.frmExamSetup))
+                                        Else
+                                            closed.Add(o) : o.Close()
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+        action()
+        closer.Stop()
+        closed.ForEach(Sub(o) o.Dispose())
+        Return seen
+    End Function
+
 End Module
