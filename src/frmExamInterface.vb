@@ -18,8 +18,6 @@ Partial Public Class frmExamInterface
     Dim isRunning As Boolean
     Dim FormLoadChk As Boolean
 
-    Dim notEnd As Boolean
-
     Dim SaupKiho As String
     Dim JRTABLE As String
     Dim JNTABLE As String
@@ -134,12 +132,12 @@ Partial Public Class frmExamInterface
     End Sub
     Private Sub cmdExamSetup_Click(sender As Object, e As EventArgs) Handles cmdExamSetup.Click
         examSetupShow()
-        ' With interface type "1" this form hides and formSelect runs. The timer setting below is
-        ' still applied afterward.
+        ' With interface type "1" this form hides and closes, and Main opens the other window. The
+        ' timer setting below is still applied until the form is disposed.
         If Trim(esR.intfType) = "1" Then
             notEnd = True
             Me.Hide()
-            formSelect()
+            Me.Close()
         End If
 
         ' autoAccept is read again after the setup screen, so turning auto mode on or off takes

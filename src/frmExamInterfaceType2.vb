@@ -5,7 +5,6 @@ Imports System.data.oledb
 Imports MySql.Data.MySqlClient
 Partial Public Class frmExamInterfaceType2
 
-    Dim notEnd As Boolean
     Dim FormLoadChk As Boolean
     Dim isRunning As Boolean
 
@@ -71,7 +70,7 @@ Partial Public Class frmExamInterfaceType2
         If Trim(esR.intfType) <> "1" Then
             notEnd = True
             Me.Hide()
-            formSelect()
+            Me.Close()
         End If
         If Trim(esR.autoAccept) = "1" Then
             opt자동전송.Checked = True

@@ -9,6 +9,8 @@ Module modExamInterface
     Public esR As modExamStructure.examSetupRecord
     Public exR As modExamStructure.examRecord
     Public exjyR As modExamStructure.examJyRecord
+    ' Set by an interface window whose setup chose the other type: it closes, and Main opens the other.
+    Public notEnd As Boolean
 
     ''' <summary>
     ''' Order matters. Other copies are killed before connecting, and End stops the process
@@ -29,7 +31,10 @@ Module modExamInterface
         If examSetupRead(esR) = False Then
             If examSetupShow(esR) = False Then Exit Sub
         End If
-        formSelect()
+        Do
+            notEnd = False
+            formSelect()
+        Loop While notEnd
 
         ' ShowDialog blocks, so this close runs only after the interface window is shut.
         If myCon IsNot Nothing AndAlso myCon.State = ConnectionState.Open Then
@@ -84,8 +89,8 @@ Module modExamInterface
     End Function
 
     ''' <summary>
-    ''' Closes either interface window if it is open before showing one modally. intfType "1" picks
-    ''' the Type2 window, and any other value picks the default.
+    ''' Closes either interface window if it is open before showing one modally, and disposes the one
+    ''' shown once it is shut. intfType "1" picks the Type2 window, and any other value picks the default.
     ''' </summary>
     Sub formSelect()
         Dim frm As Form
@@ -104,9 +109,11 @@ Module modExamInterface
             Case "1"
                 frmExamInterfaceType2.firstsetting()
                 frmExamInterfaceType2.ShowDialog()
+                frmExamInterfaceType2.Dispose()
             Case Else
                 frmExamInterface.firstSetting()
                 frmExamInterface.ShowDialog()
+                frmExamInterface.Dispose()
         End Select
     End Sub
 

@@ -265,25 +265,32 @@ Public Class CheckupToClinicTests
 
     <Fact>
     Public Sub Setup_AutoAcceptStartsTimerAtOnce_TypeOneSwitchesWindow_ExitCloses()
-        Dim f = Open()
-        f.Show()
-        Dim saved As Integer
-        Dim seen = TestDb.WithWindows(Sub()
-                                          f.cmdExamSetup.PerformClick()
-                                          Assert.True(f.Timer1.Enabled)
-                                          f.cmdExamSetup.PerformClick()
-                                      End Sub, f,
-                                      Sub(st)
-                                          saved += 1
-                                          st.chkAuto.Checked = (saved = 1)
-                                          csCombo.SelectedValue(st.cmbExamType, 0) = If(saved = 1, "0", "1")
-                                          st.cmdExamSetup.PerformClick()
+        TestDb.Reset("clinic.inf_saup", "clinic.inf_jinchal")
+        TestDb.AddBusinessAndRoom()
+        TestDb.SaveSetup("01", "0")
+        Dim f As frmExamInterface = Nothing, g As frmExamInterfaceType2 = Nothing
+        Dim saved As Integer, keptWithTimer As Boolean
+        Dim seen = TestDb.WithWindows(AddressOf modExamInterface.Main,
+                                      Sub(w)
+                                          If TypeOf w Is frmExamSetup Then
+                                              Dim st = CType(w, frmExamSetup)
+                                              saved += 1
+                                              st.chkAuto.Checked = (saved = 1)
+                                              csCombo.SelectedValue(st.cmbExamType, 0) = If(saved = 1, "0", "1")
+                                              st.cmdExamSetup.PerformClick()
+                                          ElseIf TypeOf w Is frmExamInterface Then
+                                              f = w
+                                              f.cmdExamSetup.PerformClick()
+                                              keptWithTimer = f.Visible AndAlso f.Timer1.Enabled
+                                              f.cmdExamSetup.PerformClick()
+                                          Else
+                                              g = w
+                                              g.btnExit.PerformClick()
+                                          End If
                                       End Sub)
-        Assert.Equal({"frmExamSetup", "frmExamInterfaceType2"}, seen.Concat(TestDb.Messages))
-        Assert.False(f.Timer1.Enabled)
-        Assert.False(f.Visible)
-        f.cmdExit.PerformClick()
-        Assert.True(f.IsDisposed)
+        Assert.Equal({"frmExamInterface", "frmExamSetup", "frmExamInterfaceType2"}, seen.Concat(TestDb.Messages))
+        Assert.True(keptWithTimer)
+        Assert.True(f.IsDisposed AndAlso g.IsDisposed)
     End Sub
 
 End Class

@@ -224,21 +224,29 @@ Public Class ClinicToCheckupTests
 
     <Fact>
     Public Sub SetupChoosingTypeZero_SwitchesWindow_ExitCloses()
-        Dim f = Arrange()
-        Dim seen = TestDb.WithWindows(AddressOf f.btnExamSetup.PerformClick, f,
-                                      Sub(st)
-                                          csCombo.SelectedValue(st.cmbExamType, 0) = "0"
-                                          st.cmdExamSetup.PerformClick()
-                                      End Sub)
-        Assert.Equal({"frmExamSetup", "frmExamInterface"}, seen.Concat(TestDb.Messages))
-        Assert.Equal("0", modExamInterface.esR.intfType)
-        Assert.True(f.IsDisposed)
-
-        Dim g As New frmExamInterfaceType2
-        g.firstsetting()
-        g.Show()
-        g.btnExit.PerformClick()
-        Assert.True(g.IsDisposed)
+        TestDb.Reset("clinic.inf_saup", "clinic.inf_jinchal")
+        TestDb.AddBusinessAndRoom()
+        TestDb.SaveSetup("01", "1")
+        ' Type "1" → setup "0" → type "0" window → setup "1" → a new type "1" window → 종료.
+        Dim windows As New List(Of Form)
+        TestDb.WithWindows(AddressOf modExamInterface.Main,
+                           Sub(w)
+                               windows.Add(w)
+                               If TypeOf w Is frmExamSetup Then
+                                   csCombo.SelectedValue(CType(w, frmExamSetup).cmbExamType, 0) = If(windows.Count = 2, "0", "1")
+                                   CType(w, frmExamSetup).cmdExamSetup.PerformClick()
+                               ElseIf TypeOf w Is frmExamInterface Then
+                                   CType(w, frmExamInterface).cmdExamSetup.PerformClick()
+                               ElseIf windows.Count = 1 Then
+                                   CType(w, frmExamInterfaceType2).btnExamSetup.PerformClick()
+                               Else
+                                   CType(w, frmExamInterfaceType2).btnExit.PerformClick()
+                               End If
+                           End Sub)
+        Assert.Equal({"frmExamInterfaceType2", "frmExamSetup", "frmExamInterface", "frmExamSetup", "frmExamInterfaceType2"}, windows.Select(Function(w) w.Name).Concat(TestDb.Messages))
+        Assert.Equal("1", modExamInterface.esR.intfType)
+        Assert.NotSame(windows(0), windows(4))
+        Assert.True(windows(0).IsDisposed AndAlso windows(2).IsDisposed AndAlso windows(4).IsDisposed)
     End Sub
 
 End Class

@@ -75,27 +75,34 @@ Public Module TestDb
     End Sub
 
     ''' <summary>
-    ''' Runs action, which opens windows modally. A timer hands each setup window once to setup, when given,
-    ''' and closes every other window but keep. Gives the names of the windows seen; the closed ones are
-    ''' disposed, as a dialog is not disposed on closing and the next start must make a new window.
+    ''' Runs action, which opens windows modally. A timer hands each window once to answer, when given (after
+    ''' the tick, as a busy timer does not tick in the windows that answer opens), or else closes it, and throws after 20 s, so that a window loop that never ends fails the test. Gives the
+    ''' names of the windows seen; the closed ones are disposed, as a dialog is not disposed on closing and the
+    ''' next start must make a new window.
     ''' </summary>
-    Public Function WithWindows(action As Action, Optional keep As Form = Nothing, Optional setup As Action(Of dorveLix.frmExamSetup) = Nothing) As List(Of String)
+    Public Function WithWindows(action As Action, Optional answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String), closed As New List(Of Form), handled As New List(Of Form)
+        Dim deadline = Date.Now.AddSeconds(20)
         Dim closer As New Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
+                                    If Date.Now > deadline Then Throw New TimeoutException("Windows still running: " & String.Join(", ", seen))
                                     For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If o Is keep OrElse handled.Contains(o) Then Continue For
+                                        If handled.Contains(o) Then Continue For
                                         If Not seen.Contains(o.Name) Then seen.Add(o.Name)
-                                        If setup IsNot Nothing AndAlso TypeOf o Is dorveLix.frmExamSetup Then
-                                            handled.Add(o) : setup(CType(o, dorveLix.frmExamSetup))
+                                        handled.Add(o)
+                                        If answer IsNot Nothing Then
+                                            o.BeginInvoke(answer, o)
                                         Else
                                             closed.Add(o) : o.Close()
                                         End If
                                     Next
                                 End Sub
         closer.Start()
-        action()
-        closer.Stop()
+        Try
+            action()
+        Finally
+            closer.Stop()
+        End Try
         closed.ForEach(Sub(o) o.Dispose())
         Return seen
     End Function
