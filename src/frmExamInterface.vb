@@ -462,7 +462,8 @@ Partial Public Class frmExamInterface
             pinInf.insCod = Trim(dr("pininscod") & "")
             pinInf.jinCod = Trim(dr("pinjincod") & "")
 
-            Dim sql As String = "SELECT * FROM pslinf WHERE pslacpdte = @p0 AND pslexmnum = @p1 AND psldelflg <> 'D' "
+            ' Only orders not taken yet: SendFlagUpdate marks a taken one R, and a deletion request leaves D or E.
+            Dim sql As String = "SELECT * FROM pslinf WHERE pslacpdte = @p0 AND pslexmnum = @p1 AND ifnull(psldelflg, '') = '' "
             If chkNotSend.Checked Then sql &= " AND UCASE(psltranflg) <> 'S' "
             Dim dtPsl = ParamSelect(sql & " ORDER BY pslodrnum", "exam", Ymd, pinInf.exmNum)
             If dtPsl.Rows.Count = 0 Then Continue For
@@ -474,7 +475,12 @@ Partial Public Class frmExamInterface
             exR.Sex = sexSeek(exR.Jumin)
             exR.BirthDay = birthDaySeek1(exR.Jumin)
             exR.Yuhyung = If(pinInf.insCod = "4", "04", "06")
-            exR.Jinchal = If(esR.jinchalCheck = "1" OrElse pinInf.jinCod = "", esR.Jinchal, pinInf.jinCod)
+            exR.Jinchal = If(pinInf.jinCod = "", esR.Jinchal, pinInf.jinCod)
+            ' With the setup box ticked, a room stopped on the date gives way to the lowest room valid then.
+            If esR.jinchalCheck = "1" Then
+                Dim dtJin = ParamSelect("SELECT jinchal_code FROM inf_jinchal WHERE jinchal_fymd <= @p0 AND (jinchal_lymd = '' OR jinchal_lymd >= @p0) ORDER BY jinchal_code <> @p1, jinchal_code LIMIT 1", WSREC.DBDir, Ymd, exR.Jinchal)
+                If dtJin.Rows.Count > 0 Then exR.Jinchal = dtJin.Rows(0)("jinchal_code") & ""
+            End If
             jinchalMyungSeek(exR.Jinchal, Ymd, exR.Kwamok)
             FindYuhung(exR.Yuhyung)
             Dim wjAuto As Double = 0

@@ -113,10 +113,30 @@ Public Class CheckupToClinicTests
         Assert.Equal("S " & lines.Rows(0)(0) & ",S " & lines.Rows(1)(0), TestDb.Scalar("SELECT GROUP_CONCAT(psltranflg, ' ', psltranauto ORDER BY pslodrnum) FROM exam.pslinf"))
         Assert.Equal("1", TestDb.Scalar($"SELECT COUNT(*) FROM clinic.jd WHERE jd_chart = '00000007' AND jd_ymd = '{Ymd}'"))
 
-        ' A second press takes nothing twice.
+        ' A second press takes nothing twice, with 미전송 ticked or not.
+        f.btnClick.PerformClick()
+        f.chkNotSend.Checked = False
         f.btnClick.PerformClick()
         Assert.Equal("4", TestDb.Scalar($"SELECT COUNT(*) FROM {Jy}"))
         modExamInterface.esR.JD = ""
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReceiveOrders_VisitInVendorsRoom_StoppedOneGivesLowestValidWhenTicked_DeletionCancelsIt()
+        Dim f = Open()
+        TestDb.Exec("INSERT INTO clinic.inf_jinchal (jinchal_code, jinchal_fymd, jinchal_lymd) VALUES ('02', '20000101', ''), ('03', '20000101', '20231231')")
+        modCommon.clientSetupSave("검진 Setup", "진료실", "021")
+        modExamInterface.examSetupRead(modExamInterface.esR)
+        Vendor(1, "홍길동", "800101-1234567", "C3710")
+        Vendor(2, "김영희", "9002022345678", "C3710")
+        TestDb.Exec("UPDATE exam.pininf SET pinjincod = ELT(pinexmnum, '01', '03')")
+        f.btnClick.PerformClick()
+        Assert.Equal("00000007 01,00000008 01", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_jinchal ORDER BY jr_chart) FROM jinryo01.jr202401"))
+
+        TestDb.Exec("UPDATE exam.pininf SET pindelflg = 'D' WHERE pinexmnum = 1")
+        f.btnClick.PerformClick()
+        Assert.Equal("00000007 1,00000008 0", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_dc ORDER BY jr_chart) FROM jinryo01.jr202401"))
         f.Close()
     End Sub
 
@@ -139,6 +159,11 @@ Public Class CheckupToClinicTests
         Assert.Equal("3", TestDb.Scalar($"SELECT COUNT(*) FROM jinryo01.sy202401 WHERE sy_dc = '1' AND sy_chart = '00000007'"))
         Assert.Equal("AA154 1,C3710 0,HA471 1,MC100 1", TestDb.Scalar($"SELECT GROUP_CONCAT(ch_yscode, ' ', ch_dc ORDER BY ch_yscode) FROM {Ch} WHERE ch_chart = '00000007'"))
         Assert.Equal("C3710 E R,MC100 D R", TestDb.Scalar("SELECT GROUP_CONCAT(pslodrcod, ' ', psldelflg, ' ', psltranflg ORDER BY pslodrnum) FROM exam.pslinf"))
+
+        ' The refused order is not taken again.
+        f.btnClick.PerformClick()
+        Assert.Equal("C3710 E R " & labJy, TestDb.Scalar("SELECT CONCAT_WS(' ', pslodrcod, psldelflg, psltranflg, psltranauto) FROM exam.pslinf WHERE pslodrnum = 1"))
+        Assert.Equal("1", TestDb.Scalar($"SELECT COUNT(*) FROM {Jy} WHERE jy_yscode = 'C3710'"))
         f.chkNotSend.Checked = False
         Assert.Equal({"삭제요청-거절", "삭제요청-처리완료"}, {Cell(f, 1, "DelFlag"), Cell(f, 2, "DelFlag")})
         f.Close()
