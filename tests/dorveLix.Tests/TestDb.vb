@@ -76,9 +76,10 @@ Public Module TestDb
 
     ''' <summary>
     ''' Runs action, which opens windows modally. A timer hands each window once to answer, when given (after
-    ''' the tick, as a busy timer does not tick in the windows that answer opens), or else closes it, and throws after 20 s, so that a window loop that never ends fails the test. Gives the
-    ''' names of the windows seen; the closed ones are disposed, as a dialog is not disposed on closing and the
-    ''' next start must make a new window.
+    ''' the tick, as a busy timer does not tick in the windows that answer opens), or else closes it, and
+    ''' throws after 20 s, so that a window loop that never ends fails the test. Gives the names of the
+    ''' windows seen; the closed ones are disposed, as a dialog is not disposed on closing and the next
+    ''' start must make a new window.
     ''' </summary>
     Public Function WithWindows(action As Action, Optional answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String), closed As New List(Of Form), handled As New List(Of Form)
