@@ -162,13 +162,16 @@ AND ch_dc <> '1' "
                         .Etc10 = ""
                         ' jupChk starts stamped with the visit date, the current HHmm and the user
                         ' for every category except 03. Category 05 is stamped only when SanjaeYn
-                        ' is false. Otherwise it stays "0" with empty date, time and user.
+                        ' is false. Otherwise it takes sutakChk, the key the lookup below matches
+                        ' on, with empty date, time and user.
                         If Trim(.Gubun) = "05" Then
                             If WSREC.SanjaeYn = False Then
                                 .jupChk = "1"
                                 .Jupymd = Trim(Ymd)
                                 .jupTime = Format(Now, "HHmm")
                                 .jUsername = Trim(User)
+                            Else
+                                .jupChk = sutakChk
                             End If
                         Else
                             If Trim(.Gubun) <> "03" Then
@@ -279,9 +282,10 @@ AND ch_dc <> '1' "
                                         End If
                                     Case "05"
                                         ' When SanjaeYn is on, a category 05 entry's jupchk is
-                                        ' reset to "0" on every refresh.
+                                        ' reset to sutakChk on every refresh: "0" unless the
+                                        ' split is active.
                                         If WSREC.SanjaeYn = True Then
-                                            jupchk = "0"
+                                            jupchk = sutakChk
                                         End If
                                 End Select
                                 .Etc10 = Trim(gdRow.Item("gd_etc10") & "")

@@ -818,7 +818,7 @@ Partial Class frmExamCode
         Me.tabExam.Location = New System.Drawing.Point(322, 37)
         Me.tabExam.Name = "tabExam"
         Me.tabExam.SelectedTabFont = New System.Drawing.Font("굴림", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.tabExam.SelectedTabIndex = 2
+        Me.tabExam.SelectedTabIndex = 1
         Me.tabExam.Size = New System.Drawing.Size(696, 555)
         Me.tabExam.TabIndex = 34
         Me.tabExam.TabLayoutType = DevComponents.DotNetBar.eTabLayoutType.FixedWithNavigationBox

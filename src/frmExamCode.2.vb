@@ -93,6 +93,7 @@ Partial Public Class frmExamCode
                 spreadInsert(sprMc, mRow, rec.labCod, rec.eleCod, rec.Nam)
             Next dr
         End With
+        dt.Dispose()
         sprSubCode.Sheets(0).RowCount = 0
     End Sub
 
@@ -497,8 +498,8 @@ Partial Public Class frmExamCode
             SELECT codcodflg, codLabCod, codlabseq, codlabsubcod, codelecod, 
                    codexmcod, codcodgub, codnam, codsubcodnam 
             FROM codinf 
-            WHERE codlabcod = '{0}'
-            ORDER BY codlabcod ASC, codlabseq ASC ", SqlText(labCod))
+            WHERE codcodflg = '{1}' AND codlabcod = '{0}'
+            ORDER BY codlabcod ASC, codlabseq ASC ", SqlText(labCod), ExamIndex)
 
         Dim dt As DataTable = My_SELECT(myCon, SQL, "exam")
         If dt.Rows.Count = 0 Then dt.Dispose() : Exit Sub

@@ -193,6 +193,7 @@ Partial Public Class frmExamInterface
 
     ' 보험유형의 사업장기호 찾기
     Private Sub FindYuhung(ByVal Yuh As String)
+        SaupKiho = ""
         Dim sql As String = String.Format("SELECT jh_saupkiho FROM jh WHERE jh_yuhyung ='{0}' LIMIT 1 ", SqlText(Yuh))
         Dim iRs As DataTable = My_SELECT(myCon, sql, WSREC.DBDir)
         If iRs.Rows.Count > 0 Then

@@ -289,7 +289,7 @@ OutCall:
                             SQL = SQL & " WHERE prsAcpDte ='" & SqlStr(Gymd) & "' "
                             SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
                             SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                            SQL = SQL & " AND prsLabCod = '" & SqlStr(nYscode) & "' "
+                            SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
                             SQL = SQL & " AND prsLabSubCod = '" & SqlStr(Sub_Code) & "' "
 
                             Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
@@ -314,7 +314,7 @@ OutCall:
                                     SQL = SQL & " WHERE prsAcpDte = '" & SqlStr(Gymd) & "' "
                                     SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
                                     SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                                    SQL = SQL & " AND prsLabCod = '" & SqlStr(nYscode) & "' "
+                                    SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
                                     SQL = SQL & " AND prsLabSubCod = '" & SqlStr(Sub_Code) & "' "
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If

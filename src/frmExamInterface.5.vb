@@ -106,12 +106,12 @@ Partial Public Class frmExamInterface
         Dim delTBL As String
 
 
-        If tempTable.Rows.Count > 0 Then
-            pinAcpDte = Trim(tempTable.Rows(0)("pinacpdte") & "")
-            pinExmNum = Trim(tempTable.Rows(0)("pinexmnum") & "")
-            pinInsCod = Trim(tempTable.Rows(0)("pininscod") & "")
-            pinOcmNum = Trim(tempTable.Rows(0)("pinocmnum") & "")
-            pinjincod = Trim(tempTable.Rows(0)("pinjincod") & "")
+        For Each delRow As DataRow In tempTable.Rows
+            pinAcpDte = Trim(delRow("pinacpdte") & "")
+            pinExmNum = Trim(delRow("pinexmnum") & "")
+            pinInsCod = Trim(delRow("pininscod") & "")
+            pinOcmNum = Trim(delRow("pinocmnum") & "")
+            pinjincod = Trim(delRow("pinjincod") & "")
 
             tempYuhyung = If(pinInsCod = "4", "04", "06")
 
@@ -149,7 +149,7 @@ Partial Public Class frmExamInterface
             query = query & " AND PinDelFlg = 'D' "
             query = query & " AND UCASE(ifnull(pinTranFlg,'')) = 'S' "
             Call My_EXECUTE(myCon, query, "exam")
-        End If
+        Next
         tempTable.Dispose()
 
         query = " SELECT * FROM pslInf "

@@ -432,7 +432,7 @@ Partial Public Class frmExamInterface
                         WHERE pinacpdte = '{1}' 
                         AND pinexmnum = '{2}' 
                         AND pinpatnam = '{3}' 
-                        AND pinresnum = '{4}' ", MySqlHelper.EscapeString(wjChart), Ymd, MySqlHelper.EscapeString(pinInf.exmNum), MySqlHelper.EscapeString(pinInf.patNam), MySqlHelper.EscapeString(pinInf.resNum))
+                        AND REPLACE(pinresnum, '-', '') = '{4}' ", MySqlHelper.EscapeString(wjChart), Ymd, MySqlHelper.EscapeString(pinInf.exmNum), MySqlHelper.EscapeString(pinInf.patNam), MySqlHelper.EscapeString(pinInf.resNum))
                     My_EXECUTE(myCon, sql, "exam")
                     SendFlagUpdate(1, Ymd, pinInf.exmNum, pinInf.patNam, pinInf.resNum, wjChart, "", "")
                 Else

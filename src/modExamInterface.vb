@@ -125,11 +125,11 @@ Module modExamInterface
         GC.Collect()
         GC.WaitForPendingFinalizers()
         If Environment.OSVersion.Platform = PlatformID.Win32NT Then
-            SetProcessWorkingSetSize(Process.GetCurrentProcess.Handle, -1, -1)
+            SetProcessWorkingSetSize(Process.GetCurrentProcess.Handle, New IntPtr(-1), New IntPtr(-1))
         End If
     End Sub
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal hProcess As Integer, ByVal dwMinimumWorkingSetSize As Integer, ByVal dwMaximumWorkingSetSize As Integer) As Integer
+    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal hProcess As IntPtr, ByVal dwMinimumWorkingSetSize As IntPtr, ByVal dwMaximumWorkingSetSize As IntPtr) As Integer
 
     ''' <summary>
     ''' True when every character passes IsNumeric. An empty string gives True, and Nothing throws

@@ -123,20 +123,23 @@ Public Class CheckupToClinicTests
     End Sub
 
     <Fact>
-    Public Sub ReceiveOrders_VisitInVendorsRoom_StoppedOneGivesLowestValidWhenTicked_DeletionCancelsIt()
+    Public Sub ReceiveOrders_VisitInVendorsRoom_StoppedOneGivesLowestValidWhenTicked_DeletionsCancelThem()
         Dim f = Open()
         TestDb.Exec("INSERT INTO clinic.inf_jinchal (jinchal_code, jinchal_fymd, jinchal_lymd) VALUES ('02', '20000101', ''), ('03', '20000101', '20231231')")
         modCommon.clientSetupSave("검진 Setup", "진료실", "021")
         modExamInterface.examSetupRead(modExamInterface.esR)
         Vendor(1, "홍길동", "800101-1234567", "C3710")
         Vendor(2, "김영희", "9002022345678", "C3710")
-        TestDb.Exec("UPDATE exam.pininf SET pinjincod = ELT(pinexmnum, '01', '03')")
+        Vendor(3, "박철수", "8505051555555", "C3710")
+        TestDb.Exec("UPDATE exam.pininf SET pinjincod = ELT(pinexmnum, '01', '03', '01')")
         f.btnClick.PerformClick()
-        Assert.Equal("00000007 01,00000008 01", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_jinchal ORDER BY jr_chart) FROM jinryo01.jr202401"))
+        Assert.Equal("00000007 01,00000008 01,00000009 01", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_jinchal ORDER BY jr_chart) FROM jinryo01.jr202401"))
 
-        TestDb.Exec("UPDATE exam.pininf SET pindelflg = 'D' WHERE pinexmnum = 1")
+        ' Two deletions of the day: one run cancels both.
+        TestDb.Exec("UPDATE exam.pininf SET pindelflg = 'D' WHERE pinexmnum IN (1, 3)")
         f.btnClick.PerformClick()
-        Assert.Equal("00000007 1,00000008 0", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_dc ORDER BY jr_chart) FROM jinryo01.jr202401"))
+        Assert.Equal("00000007 1,00000008 0,00000009 1", TestDb.Scalar("SELECT GROUP_CONCAT(jr_chart, ' ', jr_dc ORDER BY jr_chart) FROM jinryo01.jr202401"))
+        Assert.Equal("R,S,R", TestDb.Scalar("SELECT GROUP_CONCAT(pintranflg ORDER BY pinexmnum) FROM exam.pininf"))
         f.Close()
     End Sub
 
@@ -254,6 +257,27 @@ Public Class CheckupToClinicTests
         f.btnClick.PerformClick()
         Assert.Equal("1", TestDb.Scalar("SELECT COUNT(*) FROM clinic.gd03"))
         Assert.Equal("2", TestDb.Scalar($"SELECT COUNT(*) FROM {Ch} WHERE ch_gubun = '03' AND ch_gdauto = (SELECT gd_auto FROM clinic.gd03)"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Groups_SutakSplit_OutsourcedImagingOrderGetsOneEntryOfItsOwn()
+        Dim f = Open()
+        Dim sanjae = modCommon.WSREC.SanjaeYn, setup183 = modCommon.WSREC.Setup183
+        modCommon.WSREC.SanjaeYn = True : modCommon.WSREC.Setup183 = "Y"
+        Try
+            Vendor(1, "홍길동", "800101-1234567", "HA471")
+            f.btnClick.PerformClick()
+            ' The imaging order is then marked outsourced; each later order saves the visit's groups again.
+            TestDb.Exec($"UPDATE {Ch} SET ch_sutakchk = '1' WHERE ch_gubun = '05'")
+            For n = 2 To 3
+                TestDb.Exec($"INSERT INTO exam.pslinf (pslacpdte, pslexmnum, pslodrnum, pslodrcod, pslodrqty, pslodrtms, pslodrday) VALUES ('{Ymd}', 1, {n}, 'C3720', '1', '1', '1')")
+                f.btnClick.PerformClick()
+            Next
+        Finally
+            modCommon.WSREC.SanjaeYn = sanjae : modCommon.WSREC.Setup183 = setup183
+        End Try
+        Assert.Equal("0,1", TestDb.Scalar("SELECT GROUP_CONCAT(gd_jupchk ORDER BY gd_auto) FROM clinic.gd05"))
         f.Close()
     End Sub
 

@@ -122,16 +122,17 @@ Public Class CodeMappingTests
 
     <Fact>
     Public Sub Delete_AfterYes_RemovesTheLoadedRowsFromCodinf()
-        Dim f = Open("('1', 'MC100', 1, 'C3710', '', '기본검진묶음', '일반혈액검사'), ('1', 'MC100', 2, 'MC200', 'M', '기본검진묶음', '영상묶음'), ('0', 'C3710', 1, 'WBC', '', '일반혈액검사', '백혈구')")
+        ' MC100 is also stored as a single code, which the bundle's list leaves out.
+        Dim f = Open("('1', 'MC100', 1, 'C3710', '', '기본검진묶음', '일반혈액검사'), ('1', 'MC100', 2, 'MC200', 'M', '기본검진묶음', '영상묶음'), ('0', 'C3710', 1, 'WBC', '', '일반혈액검사', '백혈구'), ('0', 'MC100', 3, '', '', '다른코드', '')")
         Fire(f, "sprCode_CellDoubleClick", 0)
         Assert.Equal({"MC100,기본검진묶음,C3710,,1,1", ",,MC200,M,2,1"}, Grid(f.sprList1, 0, 1, 2, 5, 7, 10))
         TestDb.Answer = DialogResult.No
         f.btnDelete.PerformClick()
-        Assert.Equal(3, Codinf().Length)
+        Assert.Equal(4, Codinf().Length)
         TestDb.Answer = DialogResult.Yes
         f.btnDelete.PerformClick()
         Assert.Equal({"등록된 코드들을 삭제하시겠습니까?", "등록된 코드들을 삭제하시겠습니까?"}, TestDb.Messages)
-        Assert.Equal({"0,C3710,1,WBC,,백혈구"}, Codinf())
+        Assert.Equal({"0,C3710,1,WBC,,백혈구", "0,MC100,3,,,"}, Codinf())
         Assert.Equal(0, f.sprList1.Sheets(0).RowCount)
         Assert.Empty(Grid(f.sprCode, 0))
         f.Close()
