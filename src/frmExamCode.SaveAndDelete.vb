@@ -3,16 +3,6 @@ Imports dorveLix.modExamStructure
 Partial Public Class frmExamCode
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    ''' <summary>
-    ''' Nothing is returned as Nothing, and concatenating it gives an empty literal ''. Only quoted
-    ''' string values go through here; integer values such as ExamIndex and labSeq are concatenated
-    ''' as they are.
-    ''' </summary>
-    Private Shared Function sqlEsc(ByVal value As String) As String
-        If value Is Nothing Then Return value
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
-
     Private Sub codeSave()
 
         ' With no data rows, nothing is deleted or saved and the grid is left as it is.
@@ -77,7 +67,7 @@ Partial Public Class frmExamCode
 
         Dim Sql As String = " DELETE FROM codinf " &
         " WHERE codcodflg = '" & ExamIndex & "' " &
-        " AND codlabcod = '" & sqlEsc(labCod) & "' " &
+        " AND codlabcod = '" & SqlText(labCod) & "' " &
         " AND codlabseq = " & labSeq & " "
 
         My_EXECUTE(myCon, Sql, "exam")
@@ -88,7 +78,7 @@ Partial Public Class frmExamCode
 
         Dim Sql As String = " DELETE FROM codinf " &
         " WHERE codcodflg = '" & ExamIndex & "' " &
-        " AND codlabcod = '" & sqlEsc(labCod) & "' "
+        " AND codlabcod = '" & SqlText(labCod) & "' "
 
         My_EXECUTE(myCon, Sql, "exam")
 
@@ -103,7 +93,7 @@ Partial Public Class frmExamCode
             Dim Sql As String = " REPLACE INTO codinf "
             Sql = Sql & " ( CodCodFlg, CodLabCod, CodLabSeq, CodLabSubCod, CodEleCod, CodExmCod, CodCodGub, CodNam, CodSubCodNam ) "
             Sql = Sql & " VALUES ( "
-            Sql = Sql & " '" & sqlEsc(.codFlg) & "', '" & sqlEsc(.labCod) & "', " & .labSeq & ", '" & sqlEsc(.labSubCod) & "', '" & sqlEsc(.eleCod) & "', '" & sqlEsc(.exmCod) & "', '" & sqlEsc(.codGub) & "', '" & sqlEsc(.Nam) & "', '" & sqlEsc(.subCodNam) & "' ) "
+            Sql = Sql & " '" & SqlText(.codFlg) & "', '" & SqlText(.labCod) & "', " & .labSeq & ", '" & SqlText(.labSubCod) & "', '" & SqlText(.eleCod) & "', '" & SqlText(.exmCod) & "', '" & SqlText(.codGub) & "', '" & SqlText(.Nam) & "', '" & SqlText(.subCodNam) & "' ) "
 
             My_EXECUTE(myCon, Sql, "exam")
 
@@ -114,8 +104,8 @@ Partial Public Class frmExamCode
     Private Function examCodeExist(ByVal codFlg As String, ByVal labCod As String) As Boolean
 
         Dim Sql As String = " SELECT 1 FROM codinf "
-        Sql = Sql & " WHERE codcodflg = '" & sqlEsc(codFlg) & "' "
-        Sql = Sql & " AND codlabcod = '" & sqlEsc(labCod) & "' "
+        Sql = Sql & " WHERE codcodflg = '" & SqlText(codFlg) & "' "
+        Sql = Sql & " AND codlabcod = '" & SqlText(labCod) & "' "
 
         With My_SELECT(myCon, Sql, "exam")
 
@@ -138,7 +128,7 @@ Partial Public Class frmExamCode
         Dim seq As Integer
 
         Dim Sql As String = " SELECT * FROM mce "
-        Sql = Sql & " WHERE mce_code = '" & sqlEsc(mcCode) & "' "
+        Sql = Sql & " WHERE mce_code = '" & SqlText(mcCode) & "' "
         Sql = Sql & " AND mce_index = 'A' "
         Sql = Sql & " ORDER BY mce_dup ASC "
 
@@ -205,7 +195,7 @@ Partial Public Class frmExamCode
             SELECT mc_myung,mc_hmcode,
                    (SELECT kt_kita FROM kt WHERE kt_code = CONCAT('19', mc_hmcode)) bcode                 
             FROM mc 
-            WHERE mc_code = '{sqlEsc(mcCode)}' "
+            WHERE mc_code = '{SqlText(mcCode)}' "
         With My_SELECT(myCon, Sql, WSREC.DBDir)
 
             If .Rows.Count = 0 Then
@@ -234,7 +224,7 @@ Partial Public Class frmExamCode
     Public Function ysNameSeek(ByVal ysCode As String, Optional ByRef yCode As String = "") As String
 
         Dim Sql As String = " SELECT jk_ycode, jk_kormyung FROM yj "
-        Sql = Sql & " WHERE ys_code = '" & sqlEsc(ysCode) & "' "
+        Sql = Sql & " WHERE ys_code = '" & SqlText(ysCode) & "' "
 
         With My_SELECT(myCon, Sql, WSREC.DBDir)
 
@@ -257,7 +247,7 @@ Partial Public Class frmExamCode
 
         Dim Sql As String = " SELECT j.ys_code, j.jk_ycode, j.jk_kormyung, s.ys_bucode FROM yj j, ys s "
         Sql = Sql & " WHERE j.ys_code = s.ys_code "
-        Sql = Sql & " AND j.ys_code = '" & sqlEsc(ysCode) & "' "
+        Sql = Sql & " AND j.ys_code = '" & SqlText(ysCode) & "' "
 
         With My_SELECT(myCon, Sql, WSREC.DBDir)
 
@@ -313,7 +303,7 @@ Partial Public Class frmExamCode
         Dim seq As Integer = 0
 
         Dim Sql As String = " SELECT gs_subcode, gs_submyung FROM kgs "
-        Sql = Sql & " WHERE gs_code = '" & sqlEsc(ysCode) & "' "
+        Sql = Sql & " WHERE gs_code = '" & SqlText(ysCode) & "' "
         Sql = Sql & " ORDER BY gs_dup ASC "
 
         With My_SELECT(myCon, Sql, WSREC.DBDir)

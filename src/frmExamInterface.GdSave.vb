@@ -15,13 +15,6 @@ Partial Public Class frmExamInterface
     Dim CHTABLE As String
 
     ''' <summary>
-    ''' Nothing becomes an empty string before escaping. Callers still wrap the result in quotes.
-    ''' </summary>
-    Private Shared Function EscapeSql(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
-
-    ''' <summary>
     ''' For visit date Ymd, each category's order rows are grouped by sebugubun. A matching entry is
     ''' created or refreshed in its gd table, and the orders are linked back to it through
     ''' ch_gdauto.
@@ -44,18 +37,18 @@ Partial Public Class frmExamInterface
             If idx = 9 Then
                 strSql = "
 SELECT DISTINCT bre_gdauto AS gdauto,  bre_sebugubun AS sebugubun FROM breport 
-WHERE bre_saup = '" & EscapeSql(exR.Saup) & "' 
-AND bre_weibgu = '" & EscapeSql(exR.Weibgu) & "' 
-AND bre_chart = '" & EscapeSql(exR.Chart) & "' 
-AND bre_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' 
-AND bre_ymd = '" & EscapeSql(Ymd) & "' 
+WHERE bre_saup = '" & SqlText(exR.Saup) & "' 
+AND bre_weibgu = '" & SqlText(exR.Weibgu) & "' 
+AND bre_chart = '" & SqlText(exR.Chart) & "' 
+AND bre_yuhyung = '" & SqlText(exR.Yuhyung) & "' 
+AND bre_ymd = '" & SqlText(Ymd) & "' 
 AND bre_gubun = '" & Gubun & "' 
 AND bre_dc <> '1' "
                 ' When the site setting kSetup10 is "M", every lookup and update also matches on
                 ' Jinchal. This keeps entries from different Jinchal values on the same date
                 ' apart.
                 If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
-                    strSql = strSql & " AND bre_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                    strSql = strSql & " AND bre_jinchal = '" & SqlText(exR.Jinchal) & "' "
                 End If
                 strSql = strSql & " ORDER BY bre_gubun ASC, bre_sebugubun ASC, bre_gdauto ASC "
 
@@ -67,15 +60,15 @@ AND bre_dc <> '1' "
                     strSql = " SELECT DISTINCT ch_gdauto AS gdauto, ch_sebugubun AS sebugubun FROM " & CHTABLE
                 End If
                 strSql = strSql & " 
-WHERE ch_saup = '" & EscapeSql(exR.Saup) & "' 
-AND ch_weibgu = '" & EscapeSql(exR.Weibgu) & "' 
-AND ch_chart = '" & EscapeSql(exR.Chart) & "' 
-AND ch_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' 
-AND ch_ymd = '" & EscapeSql(Ymd) & "' 
+WHERE ch_saup = '" & SqlText(exR.Saup) & "' 
+AND ch_weibgu = '" & SqlText(exR.Weibgu) & "' 
+AND ch_chart = '" & SqlText(exR.Chart) & "' 
+AND ch_yuhyung = '" & SqlText(exR.Yuhyung) & "' 
+AND ch_ymd = '" & SqlText(Ymd) & "' 
 AND ch_gubun = '" & Gubun & "' 
 AND ch_dc <> '1' "
                 If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
-                    strSql = strSql & " AND ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                    strSql = strSql & " AND ch_jinchal = '" & SqlText(exR.Jinchal) & "' "
                 End If
                 strSql = strSql & " ORDER BY ch_gubun ASC, ch_sebugubun ASC, ch_gdauto ASC "
 
@@ -182,21 +175,21 @@ AND ch_dc <> '1' "
                             End If
                         End If
                         strSql = " SELECT gd_auto, gd_chamgo, gd_chk, gd_okchk, gd_jupchk, gd_etc10 FROM " & whatGd & " "
-                        strSql = strSql & " WHERE gd_saup = '" & EscapeSql(exR.Saup) & "' "
-                        strSql = strSql & " AND gd_weibgu = '" & EscapeSql(exR.Weibgu) & "' "
-                        strSql = strSql & " AND gd_chart = '" & EscapeSql(exR.Chart) & "' "
-                        strSql = strSql & " AND gd_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' "
+                        strSql = strSql & " WHERE gd_saup = '" & SqlText(exR.Saup) & "' "
+                        strSql = strSql & " AND gd_weibgu = '" & SqlText(exR.Weibgu) & "' "
+                        strSql = strSql & " AND gd_chart = '" & SqlText(exR.Chart) & "' "
+                        strSql = strSql & " AND gd_yuhyung = '" & SqlText(exR.Yuhyung) & "' "
                         If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
-                            strSql = strSql & " AND gd_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                            strSql = strSql & " AND gd_jinchal = '" & SqlText(exR.Jinchal) & "' "
                         End If
-                        strSql = strSql & " AND gd_ymd = '" & EscapeSql(Ymd) & "' "
-                        strSql = strSql & " AND gd_gubun = '" & EscapeSql(.Gubun) & "' "
-                        strSql = strSql & " AND gd_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                        strSql = strSql & " AND gd_ymd = '" & SqlText(Ymd) & "' "
+                        strSql = strSql & " AND gd_gubun = '" & SqlText(.Gubun) & "' "
+                        strSql = strSql & " AND gd_sebugubun = '" & SqlText(.sebuGubun) & "' "
                         ' With the sutakchk split active, orders with sutakchk "1" and all others
                         ' get separate entries for the same sebugubun. The link-back filters
                         ' repeat the same split.
                         If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
-                            strSql = strSql & " AND gd_jupchk = '" & EscapeSql(sutakChk) & "' "
+                            strSql = strSql & " AND gd_jupchk = '" & SqlText(sutakChk) & "' "
                         End If
                         strSql = strSql & " AND gd_dc <> '1' "
                         Dim dtgd As DataTable = My_SELECT(myCon, strSql, WSREC.DBDir)
@@ -210,15 +203,15 @@ AND ch_dc <> '1' "
                             strSql = strSql & " gd_progress, gd_progressrtf, gd_indate, gd_acdate, gd_opdate, gd_acuser, gd_opuser, gd_acsign, gd_opsign, gd_accert, gd_opcert, gd_etc6, "
                             strSql = strSql & " gd_etc7, gd_etc8, gd_etc9, gd_etc10 ) "
                             strSql = strSql & " VALUES ( "
-                            strSql = strSql & " NULL, " & .jrAuto & ", '" & EscapeSql(.Saup) & "', '" & EscapeSql(.Weibgu) & "', '" & EscapeSql(.Chart) & "', '" & EscapeSql(.Yuhyung) & "', '" & EscapeSql(.Jinchal) & "', '" & EscapeSql(.Ymd) & "', "
-                            strSql = strSql & " '" & EscapeSql(.Time) & "', '" & EscapeSql(.Gubun) & "', '" & EscapeSql(.sebuGubun) & "', '" & EscapeSql(.Chk) & "', '" & EscapeSql(.Jupymd) & "', '" & EscapeSql(.jupTime) & "', '" & EscapeSql(.jupChk) & "', "
+                            strSql = strSql & " NULL, " & .jrAuto & ", '" & SqlText(.Saup) & "', '" & SqlText(.Weibgu) & "', '" & SqlText(.Chart) & "', '" & SqlText(.Yuhyung) & "', '" & SqlText(.Jinchal) & "', '" & SqlText(.Ymd) & "', "
+                            strSql = strSql & " '" & SqlText(.Time) & "', '" & SqlText(.Gubun) & "', '" & SqlText(.sebuGubun) & "', '" & SqlText(.Chk) & "', '" & SqlText(.Jupymd) & "', '" & SqlText(.jupTime) & "', '" & SqlText(.jupChk) & "', "
                             ' gd_jumin is written empty. Only the derived birthday is stored.
-                            strSql = strSql & " '" & EscapeSql(.Cymd) & "', '" & EscapeSql(.cTime) & "', '" & EscapeSql(.Suname) & "', '', '" & EscapeSql(birthday) & "', '" & EscapeSql(.Sex) & "', "
-                            strSql = strSql & " '" & EscapeSql(.Nai) & "', '" & EscapeSql(.bsCode) & "', '" & EscapeSql(.erChk) & "', '" & EscapeSql(.spChk) & "', '" & EscapeSql(.snChk) & "', '" & EscapeSql(.teChk) & "', '" & EscapeSql(.okChk) & "', "
-                            strSql = strSql & " '" & EscapeSql(.Chamgo) & "', '" & EscapeSql(.jinryoChk) & "', '" & EscapeSql(.Username) & "', '" & EscapeSql(.jUsername) & "', '" & EscapeSql(.cUsername) & "', '" & EscapeSql(.Etc1) & "', '" & EscapeSql(.Etc2) & "', "
+                            strSql = strSql & " '" & SqlText(.Cymd) & "', '" & SqlText(.cTime) & "', '" & SqlText(.Suname) & "', '', '" & SqlText(birthday) & "', '" & SqlText(.Sex) & "', "
+                            strSql = strSql & " '" & SqlText(.Nai) & "', '" & SqlText(.bsCode) & "', '" & SqlText(.erChk) & "', '" & SqlText(.spChk) & "', '" & SqlText(.snChk) & "', '" & SqlText(.teChk) & "', '" & SqlText(.okChk) & "', "
+                            strSql = strSql & " '" & SqlText(.Chamgo) & "', '" & SqlText(.jinryoChk) & "', '" & SqlText(.Username) & "', '" & SqlText(.jUsername) & "', '" & SqlText(.cUsername) & "', '" & SqlText(.Etc1) & "', '" & SqlText(.Etc2) & "', "
                             ' gd_indate takes the server clock as a 14-digit yyyyMMddHHmmss
                             ' string.
-                            strSql = strSql & " '" & EscapeSql(.Etc3) & "', '" & EscapeSql(.Etc4) & "', '" & EscapeSql(.Etc5) & "', '0', '', '', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '', '', NULL, NULL, '', '', '', "
+                            strSql = strSql & " '" & SqlText(.Etc3) & "', '" & SqlText(.Etc4) & "', '" & SqlText(.Etc5) & "', '0', '', '', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '', '', NULL, NULL, '', '', '', "
                             strSql = strSql & " '', '', '', '0' ) "
                             ' .Auto must hold the new entry's key after this call. It is written
                             ' into ch_gdauto just below.
@@ -227,18 +220,18 @@ AND ch_dc <> '1' "
                             ' sebugubun to the entry, not only the row being read.
                             strSql = " UPDATE " & CHTABLE & " SET "
                             strSql = strSql & " ch_gdauto = " & .Auto & ", "
-                            strSql = strSql & " ch_weibgu = '" & EscapeSql(exR.Weibgu) & "', "
-                            strSql = strSql & " ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
-                            strSql = strSql & " WHERE ch_saup = '" & EscapeSql(exR.Saup) & "' "
-                            strSql = strSql & " AND ch_weibgu = '" & EscapeSql(exR.Weibgu) & "' "
-                            strSql = strSql & " AND ch_chart = '" & EscapeSql(exR.Chart) & "' "
-                            strSql = strSql & " AND ch_yuhyung = '" & EscapeSql(exR.Yuhyung) & "' "
+                            strSql = strSql & " ch_weibgu = '" & SqlText(exR.Weibgu) & "', "
+                            strSql = strSql & " ch_jinchal = '" & SqlText(exR.Jinchal) & "' "
+                            strSql = strSql & " WHERE ch_saup = '" & SqlText(exR.Saup) & "' "
+                            strSql = strSql & " AND ch_weibgu = '" & SqlText(exR.Weibgu) & "' "
+                            strSql = strSql & " AND ch_chart = '" & SqlText(exR.Chart) & "' "
+                            strSql = strSql & " AND ch_yuhyung = '" & SqlText(exR.Yuhyung) & "' "
                             If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
-                                strSql = strSql & " AND ch_jinchal = '" & EscapeSql(exR.Jinchal) & "' "
+                                strSql = strSql & " AND ch_jinchal = '" & SqlText(exR.Jinchal) & "' "
                             End If
-                            strSql = strSql & " AND ch_ymd = '" & EscapeSql(Ymd) & "' "
-                            strSql = strSql & " AND ch_gubun = '" & EscapeSql(.Gubun) & "' "
-                            strSql = strSql & " AND ch_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                            strSql = strSql & " AND ch_ymd = '" & SqlText(Ymd) & "' "
+                            strSql = strSql & " AND ch_gubun = '" & SqlText(.Gubun) & "' "
+                            strSql = strSql & " AND ch_sebugubun = '" & SqlText(.sebuGubun) & "' "
                             If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
                                 If Trim(sutakChk) = "1" Then
                                     strSql = strSql & " AND ch_sutakchk = '1' "
@@ -301,25 +294,25 @@ AND ch_dc <> '1' "
                                 ' The entry is repointed to the current JrAuto, and the patient
                                 ' details are overwritten with current values.
                                 strSql = strSql & " gd_jrauto = " & .jrAuto & ", "
-                                strSql = strSql & " gd_weibgu = '" & EscapeSql(.Weibgu) & "', "
-                                strSql = strSql & " gd_jinchal = '" & EscapeSql(.Jinchal) & "', "
-                                strSql = strSql & " gd_sebugubun = '" & EscapeSql(.sebuGubun) & "', "
-                                strSql = strSql & " gd_chk = '" & EscapeSql(chamgochk) & "', "
-                                strSql = strSql & " gd_okchk = '" & EscapeSql(okchk) & "', "
-                                strSql = strSql & " gd_jupchk = '" & EscapeSql(jupchk) & "', "
-                                strSql = strSql & " gd_bscode = '" & EscapeSql(.bsCode) & "', "
-                                strSql = strSql & " gd_spchk = '" & EscapeSql(.spChk) & "', "
-                                strSql = strSql & " gd_techk = '" & EscapeSql(.teChk) & "', "
-                                strSql = strSql & " gd_username = '" & EscapeSql(.Username) & "', "
-                                strSql = strSql & " gd_suname = '" & EscapeSql(.Suname) & "', "
-                                strSql = strSql & " gd_sex = '" & EscapeSql(.Sex) & "', "
-                                strSql = strSql & " gd_nai = '" & EscapeSql(.Nai) & "', "
-                                strSql = strSql & " gd_birthday = '" & EscapeSql(birthday) & "', "
-                                strSql = strSql & " gd_bscode = '" & EscapeSql(.bsCode) & "', "
+                                strSql = strSql & " gd_weibgu = '" & SqlText(.Weibgu) & "', "
+                                strSql = strSql & " gd_jinchal = '" & SqlText(.Jinchal) & "', "
+                                strSql = strSql & " gd_sebugubun = '" & SqlText(.sebuGubun) & "', "
+                                strSql = strSql & " gd_chk = '" & SqlText(chamgochk) & "', "
+                                strSql = strSql & " gd_okchk = '" & SqlText(okchk) & "', "
+                                strSql = strSql & " gd_jupchk = '" & SqlText(jupchk) & "', "
+                                strSql = strSql & " gd_bscode = '" & SqlText(.bsCode) & "', "
+                                strSql = strSql & " gd_spchk = '" & SqlText(.spChk) & "', "
+                                strSql = strSql & " gd_techk = '" & SqlText(.teChk) & "', "
+                                strSql = strSql & " gd_username = '" & SqlText(.Username) & "', "
+                                strSql = strSql & " gd_suname = '" & SqlText(.Suname) & "', "
+                                strSql = strSql & " gd_sex = '" & SqlText(.Sex) & "', "
+                                strSql = strSql & " gd_nai = '" & SqlText(.Nai) & "', "
+                                strSql = strSql & " gd_birthday = '" & SqlText(birthday) & "', "
+                                strSql = strSql & " gd_bscode = '" & SqlText(.bsCode) & "', "
                                 ' gd_etc10 is rewritten only when gd_chk ends up "0". Any other
                                 ' gd_chk value keeps the stored etc10.
                                 If Trim(chamgochk) = "0" Then
-                                    strSql = strSql & " gd_etc10 = '" & EscapeSql(.Etc10) & "', "
+                                    strSql = strSql & " gd_etc10 = '" & SqlText(.Etc10) & "', "
                                 End If
                                 ' This must stay the last SET item, because it carries no trailing
                                 ' comma before WHERE.
@@ -328,18 +321,18 @@ AND ch_dc <> '1' "
                                 Call My_EXECUTE(myCon, strSql, WSREC.DBDir)
                                 strSql = " UPDATE " & CHTABLE & " SET "
                                 strSql = strSql & " ch_gdauto = " & .Auto & ", "
-                                strSql = strSql & " ch_weibgu = '" & EscapeSql(.Weibgu) & "', "
-                                strSql = strSql & " ch_jinchal = '" & EscapeSql(.Jinchal) & "' "
-                                strSql = strSql & " WHERE ch_saup = '" & EscapeSql(.Saup) & "' "
-                                strSql = strSql & " AND ch_weibgu = '" & EscapeSql(.Weibgu) & "' "
-                                strSql = strSql & " AND ch_chart = '" & EscapeSql(.Chart) & "' "
-                                strSql = strSql & " AND ch_yuhyung = '" & EscapeSql(.Yuhyung) & "' "
+                                strSql = strSql & " ch_weibgu = '" & SqlText(.Weibgu) & "', "
+                                strSql = strSql & " ch_jinchal = '" & SqlText(.Jinchal) & "' "
+                                strSql = strSql & " WHERE ch_saup = '" & SqlText(.Saup) & "' "
+                                strSql = strSql & " AND ch_weibgu = '" & SqlText(.Weibgu) & "' "
+                                strSql = strSql & " AND ch_chart = '" & SqlText(.Chart) & "' "
+                                strSql = strSql & " AND ch_yuhyung = '" & SqlText(.Yuhyung) & "' "
                                 If UCase(Trim(WKSREC(.Saup).kSetup10)) = "M" Then
-                                    strSql = strSql & " AND ch_jinchal = '" & EscapeSql(.Jinchal) & "' "
+                                    strSql = strSql & " AND ch_jinchal = '" & SqlText(.Jinchal) & "' "
                                 End If
-                                strSql = strSql & " AND ch_ymd = '" & EscapeSql(.Ymd) & "' "
-                                strSql = strSql & " AND ch_gubun = '" & EscapeSql(.Gubun) & "' "
-                                strSql = strSql & " AND ch_sebugubun = '" & EscapeSql(.sebuGubun) & "' "
+                                strSql = strSql & " AND ch_ymd = '" & SqlText(.Ymd) & "' "
+                                strSql = strSql & " AND ch_gubun = '" & SqlText(.Gubun) & "' "
+                                strSql = strSql & " AND ch_sebugubun = '" & SqlText(.sebuGubun) & "' "
                                 If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
                                     If Trim(sutakChk) = "1" Then
                                         strSql = strSql & " AND ch_sutakchk = '1' "

@@ -27,11 +27,11 @@ Partial Public Class frmExamInterface
 
         Dim SQL As String = ""
         SQL = " SELECT DISTINCT gd_ymd, gd_gubun, gd_sebugubun FROM gd09 "
-        SQL = SQL & " WHERE gd_saup = '" & SqlStr(Saup) & "'   "
-        SQL = SQL & " AND gd_chart = '" & SqlStr(nChart) & "'   "
+        SQL = SQL & " WHERE gd_saup = '" & SqlText(Saup) & "'   "
+        SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '09' "
-        SQL = SQL & " AND gd_ymd = '" & SqlStr(Gymd) & "' "
-        SQL = SQL & " AND gd_weibgu = '" & SqlStr(Weibchk) & "' "
+        SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
+        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibchk) & "' "
         ' In MySQL a NULL gd_dc makes this comparison NULL, not true, so rows with NULL in gd_dc
         ' are dropped as well as those flagged '1'.
         SQL = SQL & " AND gd_dc <> '1' "
@@ -43,14 +43,14 @@ Partial Public Class frmExamInterface
                 Dim Sebu As String = Trim(gd_r.Item("gd_sebugubun") & "")
 
                 SQL = " SELECT * FROM breport "
-                SQL = SQL & " WHERE bre_saup = '" & SqlStr(Saup) & "' "
-                SQL = SQL & " AND bre_chart = '" & SqlStr(nChart) & "' "
-                SQL = SQL & " AND bre_ymd = '" & SqlStr(Gymd) & "' "
+                SQL = SQL & " WHERE bre_saup = '" & SqlText(Saup) & "' "
+                SQL = SQL & " AND bre_chart = '" & SqlText(nChart) & "' "
+                SQL = SQL & " AND bre_ymd = '" & SqlText(Gymd) & "' "
                 SQL = SQL & " AND bre_dc <> '1' "
                 ' A Nothing nYscode equals "" in Visual Basic string comparison, so the optional
                 ' default adds no code filter.
                 If nYscode <> "" Then
-                    SQL = SQL & " AND bre_yscode = '" & SqlStr(nYscode) & "' "
+                    SQL = SQL & " AND bre_yscode = '" & SqlText(nYscode) & "' "
                 End If
                 SQL = SQL & " ORDER BY bre_num ASC, bre_weibgu ASC, bre_yuhyung ASC, bre_jinchal ASC, bre_dup ASC "
                 Dim Breport_Dr As DataTable
@@ -63,10 +63,10 @@ Partial Public Class frmExamInterface
                         If Result <> "" Then
                             Tresult = Result
                             SQL = " SELECT * FROM prsInf "
-                            SQL = SQL & " WHERE prsAcpDte ='" & SqlStr(Gymd) & "' "
-                            SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                            SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                            SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
+                            SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
+                            SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                            SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                            SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
 
                             ' prsInf is always read and written through the "exam" database. The
                             ' source tables use WSREC.DBDir.
@@ -83,7 +83,7 @@ Partial Public Class frmExamInterface
                                     ' prsTranDtm, start empty.
                                     SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                     SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                    SQL = SQL & " '" & SqlStr(Gymd) & "', '" & SqlStr(ExamNum) & "', '" & SqlStr(nChart) & "', '" & SqlStr(ScanCode) & "', '', '" & SqlStr(Tresult) & "', "
+                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '', '" & SqlText(Tresult) & "', "
                                     SQL = SQL & " '', '', '', '', '', '')"
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
@@ -97,11 +97,11 @@ Partial Public Class frmExamInterface
                                     ' Only the result text changes. prsTranDtm and the other
                                     ' columns on the existing row are left as they were.
                                     SQL = " UPDATE prsInf  SET"
-                                    SQL = SQL & " prsMzhMnt = '" & SqlStr(Tresult) & "' "
-                                    SQL = SQL & " WHERE prsAcpDte = '" & SqlStr(Gymd) & "' "
-                                    SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                                    SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                                    SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
+                                    SQL = SQL & " prsMzhMnt = '" & SqlText(Tresult) & "' "
+                                    SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
+                                    SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                                    SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
                             End If
@@ -121,11 +121,11 @@ Partial Public Class frmExamInterface
         LabInterface = ""
         Dim SQL As String
         SQL = " SELECT * FROM gd03 "
-        SQL = SQL & " WHERE gd_saup = '" & SqlStr(nSaup) & "'   "
-        SQL = SQL & " AND gd_chart = '" & SqlStr(nChart) & "'   "
+        SQL = SQL & " WHERE gd_saup = '" & SqlText(nSaup) & "'   "
+        SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '" & Gd_gubun & "' "
-        SQL = SQL & " AND gd_ymd = '" & SqlStr(Gymd) & "' "
-        SQL = SQL & " AND gd_weibgu = '" & SqlStr(Weibchk) & "' "
+        SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
+        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibchk) & "' "
         SQL = SQL & " AND gd_dc <> '1'  "
         SQL = SQL & " ORDER BY gd_ymd, gd_weibgu ASC, gd_gubun ASC "
 
@@ -140,18 +140,18 @@ Partial Public Class frmExamInterface
                 ' CHTABLE and LATABLE are spliced in without escaping, so they must hold a bare
                 ' table name.
                 SQL = " SELECT * FROM " & CHTABLE & " "
-                SQL = SQL & " WHERE ch_saup = '" & SqlStr(nSaup) & "' "
-                SQL = SQL & " AND ch_weibgu = '" & SqlStr(Weibchk) & "' "
-                SQL = SQL & " AND ch_chart = '" & SqlStr(nChart) & "' "
-                SQL = SQL & " AND ch_yuhyung = '" & SqlStr(Yuhyung) & "' "
-                SQL = SQL & " AND ch_jinchal = '" & SqlStr(Jinchal) & "' "
-                SQL = SQL & " AND ch_ymd = '" & SqlStr(Gymd) & "' "
+                SQL = SQL & " WHERE ch_saup = '" & SqlText(nSaup) & "' "
+                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibchk) & "' "
+                SQL = SQL & " AND ch_chart = '" & SqlText(nChart) & "' "
+                SQL = SQL & " AND ch_yuhyung = '" & SqlText(Yuhyung) & "' "
+                SQL = SQL & " AND ch_jinchal = '" & SqlText(Jinchal) & "' "
+                SQL = SQL & " AND ch_ymd = '" & SqlText(Gymd) & "' "
                 SQL = SQL & " AND ch_gubun = '" & Gd_gubun & "' "
-                SQL = SQL & " AND ch_sebugubun = '" & SqlStr(SeBuGubun) & "' "
+                SQL = SQL & " AND ch_sebugubun = '" & SqlText(SeBuGubun) & "' "
                 SQL = SQL & " AND ( ch_mcodegubun = 'J' or ch_mcodegubun = 'M' ) "
                 SQL = SQL & " AND ch_dc <> '1' "
                 If nYscode <> "" Then
-                    SQL = SQL & " AND ch_yscode = '" & SqlStr(nYscode) & "' "
+                    SQL = SQL & " AND ch_yscode = '" & SqlText(nYscode) & "' "
                 End If
                 SQL = SQL & " ORDER BY ch_dup1 ASC "
 
@@ -173,8 +173,8 @@ Partial Public Class frmExamInterface
                             ' The key is eight trimmed values joined by seven commas. It equals
                             ' this 34-character prefix only when those values total 27 characters,
                             ' so every part must keep its full stored width.
-                            SQL = SQL & " WHERE left(la_key,34)  = '" & SqlStr(LaSearchKey) & "' "
-                            SQL = SQL & " AND la_yscode ='" & SqlStr(ScanCode) & "' "
+                            SQL = SQL & " WHERE left(la_key,34)  = '" & SqlText(LaSearchKey) & "' "
+                            SQL = SQL & " AND la_yscode ='" & SqlText(ScanCode) & "' "
                             SQL = SQL & " AND la_dc <> '1' "
                             SQL = SQL & " ORDER BY la_dup ASC "
                             Dim La_DR As DataTable = My_SELECT(myCon, SQL, WSREC.DBDir)
@@ -189,11 +189,11 @@ Partial Public Class frmExamInterface
                                         Result = Trim(La_R.Item("la_values") & "")
 
                                         SQL = " SELECT * FROM prsInf "
-                                        SQL = SQL & " WHERE prsAcpDte ='" & SqlStr(Gymd) & "' "
-                                        SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                                        SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                                        SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
-                                        SQL = SQL & " AND prsLabSubCod = '" & SqlStr(SubCode) & "' "
+                                        SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
+                                        SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                                        SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                                        SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                        SQL = SQL & " AND prsLabSubCod = '" & SqlText(SubCode) & "' "
                                         Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
                                         If prs_Dr.Rows.Count = 0 Then
                                             If Gubun = "1" Then
@@ -201,7 +201,7 @@ Partial Public Class frmExamInterface
                                             Else
                                                 SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                                 SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                                SQL = SQL & " '" & SqlStr(Gymd) & "', '" & SqlStr(ExamNum) & "', '" & SqlStr(nChart) & "', '" & SqlStr(ScanCode) & "', '" & SqlStr(SubCode) & "', '" & SqlStr(Result) & "', "
+                                                SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '" & SqlText(SubCode) & "', '" & SqlText(Result) & "', "
                                                 SQL = SQL & " '', '', '', '', '', '')"
                                                 My_EXECUTE(myCon, SQL, "exam")
                                             End If
@@ -214,12 +214,12 @@ Partial Public Class frmExamInterface
                                                 GoTo OutCall
                                             Else
                                                 SQL = " UPDATE prsInf  SET"
-                                                SQL = SQL & " prsMzhMnt = '" & SqlStr(Result) & "' "
-                                                SQL = SQL & " WHERE prsAcpDte = '" & SqlStr(Gymd) & "' "
-                                                SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                                                SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                                                SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
-                                                SQL = SQL & " AND prsLabSubCod = '" & SqlStr(SubCode) & "' "
+                                                SQL = SQL & " prsMzhMnt = '" & SqlText(Result) & "' "
+                                                SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
+                                                SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                                                SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                                                SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                                SQL = SQL & " AND prsLabSubCod = '" & SqlText(SubCode) & "' "
                                                 My_EXECUTE(myCon, SQL, "exam")
                                             End If
                                         End If
@@ -246,11 +246,11 @@ OutCall:
 
         Dim SQL As String
         SQL = " SELECT DISTINCT gd_ymd, gd_gubun, gd_sebugubun, gd_yuhyung FROM gd03 "
-        SQL = SQL & " WHERE gd_saup = '" & SqlStr(nSaup) & "'   "
-        SQL = SQL & " AND gd_chart = '" & SqlStr(nChart) & "'   "
+        SQL = SQL & " WHERE gd_saup = '" & SqlText(nSaup) & "'   "
+        SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '" & Gd_gubun & "' "
-        SQL = SQL & " AND gd_ymd = '" & SqlStr(Gymd) & "' "
-        SQL = SQL & " ANd gd_weibgu = '" & SqlStr(Weibchk) & "' "
+        SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
+        SQL = SQL & " ANd gd_weibgu = '" & SqlText(Weibchk) & "' "
         SQL = SQL & " AND gd_dc <> '1' "
         SQL = SQL & " ORDER BY gd_ymd, gd_weibgu ASC, gd_gubun ASC "
 
@@ -262,16 +262,16 @@ OutCall:
                 Dim Yuhyung As String = Trim(Gd_R.Item("gd_yuhyung") & "")
 
                 SQL = " SELECT * FROM " & CHTABLE & " "
-                SQL = SQL & " WHERE ch_saup = '" & SqlStr(nSaup) & "' "
-                SQL = SQL & " AND ch_weibgu = '" & SqlStr(Weibchk) & "' "
-                SQL = SQL & " AND ch_chart = '" & SqlStr(nChart) & "' "
-                SQL = SQL & " AND ch_yuhyung = '" & SqlStr(Yuhyung) & "' "
-                SQL = SQL & " AND ch_ymd = '" & SqlStr(Gymd) & "' "
+                SQL = SQL & " WHERE ch_saup = '" & SqlText(nSaup) & "' "
+                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibchk) & "' "
+                SQL = SQL & " AND ch_chart = '" & SqlText(nChart) & "' "
+                SQL = SQL & " AND ch_yuhyung = '" & SqlText(Yuhyung) & "' "
+                SQL = SQL & " AND ch_ymd = '" & SqlText(Gymd) & "' "
                 SQL = SQL & " AND ch_gubun =  '" & Gd_gubun & "' "
-                SQL = SQL & " AND ch_sebugubun = '" & SqlStr(SeBuGubun) & "' "
+                SQL = SQL & " AND ch_sebugubun = '" & SqlText(SeBuGubun) & "' "
                 SQL = SQL & " AND ch_dc <> '1' "
                 If nYscode <> "" Then
-                    SQL = SQL & " AND ch_yscode = '" & SqlStr(nYscode) & "' "
+                    SQL = SQL & " AND ch_yscode = '" & SqlText(nYscode) & "' "
                 End If
                 SQL = SQL & " ORDER BY ch_ymd DESC, ch_weibgu ASC, ch_yuhyung ASC, ch_jinchal ASC, ch_dup1 ASC, ch_dup ASC "
 
@@ -286,11 +286,11 @@ OutCall:
                             Dim Result As String = Trim(Ch_R.Item("ch_values") & "")
 
                             SQL = " SELECT * FROM prsInf "
-                            SQL = SQL & " WHERE prsAcpDte ='" & SqlStr(Gymd) & "' "
-                            SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                            SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                            SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
-                            SQL = SQL & " AND prsLabSubCod = '" & SqlStr(Sub_Code) & "' "
+                            SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
+                            SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                            SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                            SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                            SQL = SQL & " AND prsLabSubCod = '" & SqlText(Sub_Code) & "' "
 
                             Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
                             If prs_Dr.Rows.Count = 0 Then
@@ -299,7 +299,7 @@ OutCall:
                                 Else
                                     SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                     SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                    SQL = SQL & " '" & SqlStr(Gymd) & "', '" & SqlStr(ExamNum) & "', '" & SqlStr(nChart) & "', '" & SqlStr(ScanCode) & "', '" & SqlStr(Sub_Code) & "', '" & SqlStr(Result) & "', "
+                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '" & SqlText(Sub_Code) & "', '" & SqlText(Result) & "', "
                                     SQL = SQL & " '', '', '', '', '', '')"
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
@@ -310,12 +310,12 @@ OutCall:
                                     LabResult = "Y" & Trim(prs_Dr.Rows(0).Item("prsTranDtm") & "")
                                 Else
                                     SQL = " UPDATE prsInf  SET"
-                                    SQL = SQL & " prsMzhMnt = '" & SqlStr(Result) & "' "
-                                    SQL = SQL & " WHERE prsAcpDte = '" & SqlStr(Gymd) & "' "
-                                    SQL = SQL & " AND prsExmNum = '" & SqlStr(ExamNum) & "' "
-                                    SQL = SQL & " AND prsOcmNum = '" & SqlStr(nChart) & "' "
-                                    SQL = SQL & " AND prsLabCod = '" & SqlStr(ScanCode) & "' "
-                                    SQL = SQL & " AND prsLabSubCod = '" & SqlStr(Sub_Code) & "' "
+                                    SQL = SQL & " prsMzhMnt = '" & SqlText(Result) & "' "
+                                    SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
+                                    SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
+                                    SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
+                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                    SQL = SQL & " AND prsLabSubCod = '" & SqlText(Sub_Code) & "' "
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
                             End If
@@ -356,31 +356,22 @@ OutCall:
         SQL = SQL & " VALUES ( "
         ' jr_dd takes characters 7 and 8 of Ymd, which is the day when Ymd is an 8-character
         ' yyyyMMdd string.
-        SQL = SQL & nAuto & ", '" & SqlStr(exR.Saup) & "', '" & SqlStr(exR.Weibgu) & "', '" & SqlStr(exR.Chart) & "', '" & SqlStr(exR.Yuhyung) & "', '" & SqlStr(exR.Jinchal) & "', '" & SqlStr(Mid(Ymd, 7, 2)) & "', "
-        SQL = SQL & " '" & SqlStr(Ymd) & "', '" & SqlStr(exR.Chojae) & "', '" & SqlStr(exR.Yewe) & "', '" & SqlStr(exR.Time) & "', '" & SqlStr(exR.JY) & "', '" & SqlStr(exR.Gongje) & "', '" & SqlStr(exR.Gongsang) & "', "
+        SQL = SQL & nAuto & ", '" & SqlText(exR.Saup) & "', '" & SqlText(exR.Weibgu) & "', '" & SqlText(exR.Chart) & "', '" & SqlText(exR.Yuhyung) & "', '" & SqlText(exR.Jinchal) & "', '" & SqlText(Mid(Ymd, 7, 2)) & "', "
+        SQL = SQL & " '" & SqlText(Ymd) & "', '" & SqlText(exR.Chojae) & "', '" & SqlText(exR.Yewe) & "', '" & SqlText(exR.Time) & "', '" & SqlText(exR.JY) & "', '" & SqlText(exR.Gongje) & "', '" & SqlText(exR.Gongsang) & "', "
         ' These values go in without quotes, so each must render as a SQL number.
         SQL = SQL & " " & exR.Toyak & ", " & exR.Chong & ", " & exR.Bon & ", " & exR.Chung & ", " & exR.Bigup & ", " & exR.Gyobu & ", " & exR.Chongto & ", "
         ' Encryptsql's result is placed without quotes, so it is inserted as a SQL expression and
         ' not as a string literal.
-        SQL = SQL & " '1', '', '" & SqlStr(User) & "', '" & SqlStr(exR.Suname) & "', " & Encryptsql(exR.Jumin) & ", '" & SqlStr(exR.Sex) & "', " & exR.Age & ", '" & SqlStr(SaupKiho) & "', "
-        SQL = SQL & " ' ', '" & SqlStr(exR.Suname) & "', '0', '" & SqlStr(exR.Kwamok) & "', '0', '0', "
-        SQL = SQL & " '0', '0', '0', '0', '" & SqlStr(exR.CalText) & "', '0', '0', "
+        SQL = SQL & " '1', '', '" & SqlText(User) & "', '" & SqlText(exR.Suname) & "', " & Encryptsql(exR.Jumin) & ", '" & SqlText(exR.Sex) & "', " & exR.Age & ", '" & SqlText(SaupKiho) & "', "
+        SQL = SQL & " ' ', '" & SqlText(exR.Suname) & "', '0', '" & SqlText(exR.Kwamok) & "', '0', '0', "
+        SQL = SQL & " '0', '0', '0', '0', '" & SqlText(exR.CalText) & "', '0', '0', "
         SQL = SQL & " '0', '0', ' ', '0', ' ', ' ', ' ', ' ', "
         ' jr_indate takes the database server's clock as a 14-digit yyyyMMddHHmmss string, not the
         ' desktop's time.
         SQL = SQL & " DATE_FORMAT(now(),'%Y%m%d%H%i%s'), ' ', '', '', ' ', '', '', NULL, NULL, NULL, NULL, '', "
-        SQL = SQL & " '', '', '', '0', '', '', '', '', '', '', '', '', '', '" & SqlStr(WSREC.Setup237) & "', '" & SqlStr(exR.BirthDay) & "' ) "
+        SQL = SQL & " '', '', '', '0', '', '', '', '', '', '', '', '', '', '" & SqlText(WSREC.Setup237) & "', '" & SqlText(exR.BirthDay) & "' ) "
         My_EXECUTE(myCon, SQL, WSREC.JinryoDir & exR.Saup)
     End Sub
-
-    ''' <summary>
-    ''' Escapes a value for use inside single quotes in SQL text. It adds no quotes itself, and
-    ''' Nothing becomes an empty string.
-    ''' </summary>
-    Private Shared Function SqlStr(ByVal Value As String) As String
-        If Value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(Value)
-    End Function
 #End Region
 
 End Class
