@@ -117,17 +117,17 @@ Partial Public Class frmExamInterface
         iRs.Dispose()
     End Sub
 
-    Private Sub SendFlagUpdate(ByVal Gubun As Integer, ByVal Ymd As String, ByVal Num As String, ByVal Name As String, ByVal Jumin As String,
-                               Optional ByVal Value1 As String = "", Optional ByVal Value2 As String = "", Optional ByVal Value3 As String = "")
+    Private Sub SendFlagUpdate(ByVal Gubun As Integer, ByVal Ymd As String, ByVal ExmNum As String, ByVal Suname As String, ByVal Jumin As String,
+                               Optional ByVal Chart As String = "", Optional ByVal OdrCod As String = "", Optional ByVal JyAuto As String = "")
         Dim sql As String
         If Gubun = 1 Then
             sql = " UPDATE pinInf SET " &
                   "   pinDelFlg ='R' " &
                   " , pinTranFlg = 'S' " &
                   " , pinTranDtm = DATE_FORMAT(now(),'%Y%m%d%H%i%s') " &
-                  " , pinOcmNum = '" & SqlText(Value1) & "' " &
+                  " , pinOcmNum = '" & SqlText(Chart) & "' " &
                   " WHERE pinAcpDte = '" & SqlText(Ymd) & "' " &
-                  " AND pinExmNum = '" & SqlText(Num) & "' " &
+                  " AND pinExmNum = '" & SqlText(ExmNum) & "' " &
                   " AND ifnull(pinDelFlg, '') <> 'D' "
             ' Only rows not flagged 'D' are changed. The transfer time is stored as a 14-digit
             ' yyyyMMddHHmmss string.
@@ -139,17 +139,16 @@ Partial Public Class frmExamInterface
                     If TypeOf .Cells(i, 0).Tag Is modExamStructure.pinInfRecord Then
                         Dim pinR As modExamStructure.pinInfRecord = CType(.Cells(i, 0).Tag, modExamStructure.pinInfRecord)
                         ' A grid row matches only on date, exam number, name and resident number
-                        ' together. CDbl throws if Num is not numeric. lblChart keeps the last
+                        ' together. CDbl throws if ExmNum is not numeric. lastChart keeps the last
                         ' matched chart.
-                        If pinR.acpDte = Ymd AndAlso pinR.exmNum = CDbl(Num) AndAlso pinR.patNam = Name AndAlso Replace(pinR.resNum, "-", "") = Jumin Then
-                            .Cells(i, .Columns("차트번호").Index).Value = Value1
-                            lblChart = Value1
+                        If pinR.acpDte = Ymd AndAlso pinR.exmNum = CDbl(ExmNum) AndAlso pinR.patNam = Suname AndAlso Replace(pinR.resNum, "-", "") = Jumin Then
+                            .Cells(i, .Columns("차트번호").Index).Value = Chart
+                            lastChart = Chart
                         End If
                     End If
                 Next
             End With
         ElseIf Gubun = 2 Then
-            ' Value1 is the chart number, Value2 the order code and Value3 the treatment auto id.
             sql = String.Format("UPDATE pslInf SET " &
                                 "   pslDelFlg ='R' " &
                                 " , pslTranFlg = 'S' " &
@@ -160,7 +159,7 @@ Partial Public Class frmExamInterface
                                 " And pslExmNum = '{3}' " &
                                 " And pslOdrcod = '{4}' " &
                                 " And ifnull(pslDelFlg, '') <> 'D' ",
-                                SqlText(Value1), Value3, SqlText(Ymd), SqlText(Num), SqlText(Value2))
+                                SqlText(Chart), JyAuto, SqlText(Ymd), SqlText(ExmNum), SqlText(OdrCod))
             My_EXECUTE(myCon, sql, "exam")
         End If
     End Sub
@@ -241,7 +240,7 @@ Partial Public Class frmExamInterface
         Return BirthDay
     End Function
 
-    Private Sub ErJYSet(ByVal pslR As modExamStructure.pslInfRecord, ByVal Ymd As String, ByVal wYs As wysRecord, ByVal McGubun As Boolean)
+    Private Sub ErJYSet(ByVal pslR As modExamStructure.pslInfRecord, ByVal Ymd As String, ByVal wYs As wysRecord, ByVal isMc As Boolean)
         Dim sql As String
         With exjyR
             .Saup = exR.Saup
@@ -255,7 +254,7 @@ Partial Public Class frmExamInterface
             .Gu = "9"
             ' The order of these settings matters: odrTms "9" later replaces this Gu with "2", and
             ' Chongto 99 blanks it.
-            If pslR.spcRem = "M" Or McGubun Or pslR.odrQty = "100" Then .Gu = "M"
+            If pslR.spcRem = "M" Or isMc Or pslR.odrQty = "100" Then .Gu = "M"
             .Wecode = wYs.Yewe
             .HCode = wYs.hCode
             .MCode = wYs.mCode
@@ -306,8 +305,8 @@ Partial Public Class frmExamInterface
             End If
             .dpCode = wYs.Sutakgu
             .SutakKiho = wYs.Yoyangno
-            ' CDbl throws if Yakgu is not numeric. dpGubun is set only here; otherwise it keeps
-            ' its earlier exjyR value.
+            ' CDbl throws if Yakgu is not numeric. dpGubun is set only here; otherwise it stays
+            ' Nothing (written as empty), because both callers pass a New exjyR.
             If .HCode = "09" And CDbl(wYs.Yakgu) = 1 And .dpCode <> "" And .SutakKiho <> "" Then .dpGubun = "01"
             .delFlg = "0"
             If pslR.delFlg = "D" Then .delFlg = "1"
@@ -318,11 +317,11 @@ Partial Public Class frmExamInterface
     ''' The next jy_dup for the entry ignores rows with jy_dc = '1'. An entry with no rows gives 1,
     ''' because IFNULL yields 0.
     ''' </summary>
-    Private Function MaxDupSeek(ByVal Auto As Double) As Integer
+    Private Function MaxDupSeek(ByVal JrAuto As Double) As Integer
         Dim sql As String
         Dim Dup As Integer = 1
         sql = " SELECT IFNULL(MAX(jy_dup),0) as mdup FROM " & JYTABLE
-        sql &= " WHERE jy_jrauto = " & Auto
+        sql &= " WHERE jy_jrauto = " & JrAuto
         sql &= " AND jy_dc <> '1' "
         ' The treatment database path is JinryoDir followed by the business code.
         Dim iRs As DataTable = My_SELECT(myCon, sql, WSREC.JinryoDir & esR.Saup)
@@ -482,7 +481,7 @@ Partial Public Class frmExamInterface
 
     ' 지원실 결과 전송
     Private Sub JiwonResultSend(ByVal Ymd As String, Optional ByVal ReSend As Boolean = False)
-        ' DISTINCT plus preKey send each order and exam number pair once. With chkNotSend checked,
+        ' DISTINCT plus preKey send each chart and exam number pair once. With chkNotSend checked,
         ' only rows already marked 'S' are sent.
         Dim sql As String = String.Format(" SELECT DISTINCT PslOcmNum, PslExmNum FROM pslInf " &
                                           " WHERE pslAcpDte = '{0}' " &
@@ -496,11 +495,11 @@ Partial Public Class frmExamInterface
             preKey = ""
             For Each dr As DataRow In iRs.Rows
                 Dim ocmNum As String = Trim(dr("pslocmnum") & "")
-                Dim Gubun As String = "2"
+                Dim Weibgu As String = "2"
                 Dim exmNum As String = Trim(dr("pslexmnum") & "")
                 If preKey <> ocmNum & exmNum Then
-                    LabInterface("0", esR.Saup, ocmNum, Ymd, exmNum, Gubun, Nothing)
-                    PandokResult("0", esR.Saup, ocmNum, Ymd, exmNum, Gubun, Nothing)
+                    LabInterface("0", esR.Saup, ocmNum, Ymd, exmNum, Weibgu, Nothing)
+                    PandokResult("0", esR.Saup, ocmNum, Ymd, exmNum, Weibgu, Nothing)
                     preKey = ocmNum & exmNum
                 End If
             Next

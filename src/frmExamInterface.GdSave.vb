@@ -22,16 +22,16 @@ Partial Public Class frmExamInterface
     Private Sub gdSave(ByVal Ymd As String, ByVal JrAuto As Double)
         Dim strSql As String = ""
         Dim idx As Integer
-        Dim whatGd As String
-        Dim gdJrauto As Double
+        Dim gdTable As String
+        Dim chGdAuto As Double
         ' Only categories 01 to 05 and 09 are processed. Each Gubun maps to table gd01 to gd05 or
-        ' gd09 through whatGd.
+        ' gd09 through gdTable.
         For idx = 1 To 9
             If idx >= 6 And idx <> 9 Then Continue For
             ' Format yields "01" to "09". The value holds only digits, so it is concatenated
             ' unescaped.
             Dim Gubun As String = Format(idx, "00")
-            whatGd = "gd" & Gubun
+            gdTable = "gd" & Gubun
             ' Category 09 takes its order rows from breport instead of CHTABLE. The later
             ' link-back updates still target CHTABLE.
             If idx = 9 Then
@@ -47,14 +47,14 @@ AND bre_dc <> '1' "
                 ' When the site setting kSetup10 is "M", every lookup and update also matches on
                 ' Jinchal. This keeps entries from different Jinchal values on the same date
                 ' apart.
-                If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
                     strSql = strSql & " AND bre_jinchal = '" & SqlText(exR.Jinchal) & "' "
                 End If
                 strSql = strSql & " ORDER BY bre_gubun ASC, bre_sebugubun ASC, bre_gdauto ASC "
 
 
             Else
-                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And UCase(WSREC.Setup183) = "Y" Then
                     strSql = " SELECT DISTINCT ch_gdauto AS gdauto, ch_sebugubun AS sebugubun, ch_sutakchk AS chjupchk FROM " & CHTABLE
                 Else
                     strSql = " SELECT DISTINCT ch_gdauto AS gdauto, ch_sebugubun AS sebugubun FROM " & CHTABLE
@@ -67,7 +67,7 @@ AND ch_yuhyung = '" & SqlText(exR.Yuhyung) & "'
 AND ch_ymd = '" & SqlText(Ymd) & "' 
 AND ch_gubun = '" & Gubun & "' 
 AND ch_dc <> '1' "
-                If Microsoft.VisualBasic.UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
+                If UCase(Trim(WKSREC(exR.Saup).kSetup10)) = "M" Then
                     strSql = strSql & " AND ch_jinchal = '" & SqlText(exR.Jinchal) & "' "
                 End If
                 strSql = strSql & " ORDER BY ch_gubun ASC, ch_sebugubun ASC, ch_gdauto ASC "
@@ -77,28 +77,28 @@ AND ch_dc <> '1' "
             ' A category with no order rows for this visit is skipped.
             If dt.Rows.Count > 0 Then
                 For Each Row As DataRow In dt.Rows
-                    gdJrauto = Row("gdAuto")
+                    chGdAuto = Row("gdAuto")
                     Dim sutakChk As String = "0"
                     ' sutakChk stays "0" unless the split is active, so the later filters then use
                     ' ch_sutakchk <> '1'.
-                    If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                    If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And UCase(WSREC.Setup183) = "Y" Then
                         sutakChk = Trim(Row("chJupchk") & "")
                     End If
-                    ' gdRecord is used as a value type here, since its members are set right after
-                    ' assigning Nothing. Resetting it per row keeps .Auto and the other fields
-                    ' from carrying over to the next order.
-                    Dim GdRe_SREC As gdRecord = Nothing
-                    With GdRe_SREC
+                    ' gdRecord is a structure, so assigning Nothing clears every field. Resetting
+                    ' it per row keeps .Auto and the other fields from carrying over to the next
+                    ' order.
+                    Dim gdR As gdRecord = Nothing
+                    With gdR
                         .jrAuto = JrAuto
-                        .Saup = Microsoft.VisualBasic.Trim(exR.Saup)
-                        .Weibgu = Microsoft.VisualBasic.Trim(exR.Weibgu)
-                        .Chart = Microsoft.VisualBasic.Trim(exR.Chart)
-                        .Yuhyung = Microsoft.VisualBasic.Trim(exR.Yuhyung)
-                        .Jinchal = Microsoft.VisualBasic.Trim(exR.Jinchal)
+                        .Saup = Trim(exR.Saup)
+                        .Weibgu = Trim(exR.Weibgu)
+                        .Chart = Trim(exR.Chart)
+                        .Yuhyung = Trim(exR.Yuhyung)
+                        .Jinchal = Trim(exR.Jinchal)
                         ' Time is the current clock as HHmm, for example "1405".
                         .Time = Format(Now, "HHmm")
-                        .Ymd = Microsoft.VisualBasic.Trim(Ymd)
-                        .Gubun = Microsoft.VisualBasic.Trim(Gubun)
+                        .Ymd = Trim(Ymd)
+                        .Gubun = Trim(Gubun)
                         .sebuGubun = Trim(Row("SebuGubun") & "")
                         .Chk = "0"
                         .Jupymd = ""
@@ -106,13 +106,13 @@ AND ch_dc <> '1' "
                         .jupChk = "0"
                         .Cymd = ""
                         .cTime = ""
-                        .Suname = Microsoft.VisualBasic.Trim(exR.Suname)
-                        .Jumin = Microsoft.VisualBasic.Trim(exR.Jumin)
+                        .Suname = Trim(exR.Suname)
+                        .Jumin = Trim(exR.Jumin)
                         ' The first six Jumin characters are prefixed with a century chosen by the
                         ' seventh, giving eight characters. For example, "850312" with a seventh
                         ' digit of 1 becomes "19850312".
                         Dim birthday As String = Microsoft.VisualBasic.Left(exR.Jumin, 6)
-                        Select Case Microsoft.VisualBasic.Mid(exR.Jumin, 7, 1)
+                        Select Case Mid(exR.Jumin, 7, 1)
                             Case "9", "0"
                                 birthday = "18" & birthday
                             Case "3", "4"
@@ -129,7 +129,7 @@ AND ch_dc <> '1' "
                             Case Else
                                 birthday = "19" & birthday
                         End Select
-                        .Sex = Microsoft.VisualBasic.Trim(exR.Sex)
+                        .Sex = Trim(exR.Sex)
                         .Nai = exR.Age
                         .bsCode = ""
                         .erChk = "0"
@@ -174,7 +174,7 @@ AND ch_dc <> '1' "
                                 .jUsername = Trim(User)
                             End If
                         End If
-                        strSql = " SELECT gd_auto, gd_chamgo, gd_chk, gd_okchk, gd_jupchk, gd_etc10 FROM " & whatGd & " "
+                        strSql = " SELECT gd_auto, gd_chamgo, gd_chk, gd_okchk, gd_jupchk, gd_etc10 FROM " & gdTable & " "
                         strSql = strSql & " WHERE gd_saup = '" & SqlText(exR.Saup) & "' "
                         strSql = strSql & " AND gd_weibgu = '" & SqlText(exR.Weibgu) & "' "
                         strSql = strSql & " AND gd_chart = '" & SqlText(exR.Chart) & "' "
@@ -188,7 +188,7 @@ AND ch_dc <> '1' "
                         ' With the sutakchk split active, orders with sutakchk "1" and all others
                         ' get separate entries for the same sebugubun. The link-back filters
                         ' repeat the same split.
-                        If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                        If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And UCase(WSREC.Setup183) = "Y" Then
                             strSql = strSql & " AND gd_jupchk = '" & SqlText(sutakChk) & "' "
                         End If
                         strSql = strSql & " AND gd_dc <> '1' "
@@ -196,7 +196,7 @@ AND ch_dc <> '1' "
                         If dtgd.Rows.Count = 0 Then
                             ' gd_auto is passed as NULL, so the auto-increment assigns a new key
                             ' and this acts as an insert.
-                            strSql = " REPLACE INTO " & whatGd & " "
+                            strSql = " REPLACE INTO " & gdTable & " "
                             strSql = strSql & " ( gd_auto, gd_jrauto, gd_saup, gd_weibgu, gd_chart, gd_yuhyung, gd_jinchal, gd_ymd, gd_time, gd_gubun, gd_sebugubun, gd_chk, gd_jupymd, "
                             strSql = strSql & " gd_juptime, gd_jupchk, gd_cymd, gd_ctime, gd_suname, gd_jumin, gd_birthday, gd_sex, gd_nai, gd_bscode, gd_erchk, gd_spchk, gd_snchk, "
                             strSql = strSql & " gd_techk, gd_okchk, gd_chamgo, gd_jinryochk, gd_username, gd_jusername, gd_cusername, gd_etc1, gd_etc2, gd_etc3, gd_etc4, gd_etc5, gd_dc, "
@@ -232,7 +232,7 @@ AND ch_dc <> '1' "
                             strSql = strSql & " AND ch_ymd = '" & SqlText(Ymd) & "' "
                             strSql = strSql & " AND ch_gubun = '" & SqlText(.Gubun) & "' "
                             strSql = strSql & " AND ch_sebugubun = '" & SqlText(.sebuGubun) & "' "
-                            If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                            If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And UCase(WSREC.Setup183) = "Y" Then
                                 If Trim(sutakChk) = "1" Then
                                     strSql = strSql & " AND ch_sutakchk = '1' "
                                 Else
@@ -245,19 +245,19 @@ AND ch_dc <> '1' "
                             ' Only the first matching entry is used.
                             Dim gdRow As DataRow = dtgd.Rows(0)
                             .Auto = gdRow("gd_auto")
-                            Dim chamgochk As String
+                            Dim chk As String
                             Dim okchk As String
                             Dim jupchk As String
-                            chamgochk = Trim(gdRow.Item("gd_chk") & "")
+                            chk = Trim(gdRow.Item("gd_chk") & "")
                             okchk = Trim(gdRow.Item("gd_okchk") & "")
                             jupchk = Trim(gdRow.Item("gd_jupchk") & "")
                             ' An existing entry is refreshed and re-linked only when this order
                             ' row has no entry key yet (gdauto 0). Rows already linked to an entry
                             ' cause no write at all.
-                            If gdJrauto = 0 Then
+                            If chGdAuto = 0 Then
                                 ' A gd_chk of "1" falls back to "0" and a gd_okchk of "2" falls
                                 ' back to "1". Other stored values are written back unchanged.
-                                If Trim(chamgochk) = "1" Then chamgochk = "0"
+                                If Trim(chk) = "1" Then chk = "0"
                                 If Trim(okchk) = "2" Then okchk = "1"
                                 Select Case .Gubun
                                     Case "01", "02"
@@ -290,14 +290,14 @@ AND ch_dc <> '1' "
                                     Case Else
                                         .Etc10 = "0"
                                 End Select
-                                strSql = " UPDATE " & whatGd & " SET "
+                                strSql = " UPDATE " & gdTable & " SET "
                                 ' The entry is repointed to the current JrAuto, and the patient
                                 ' details are overwritten with current values.
                                 strSql = strSql & " gd_jrauto = " & .jrAuto & ", "
                                 strSql = strSql & " gd_weibgu = '" & SqlText(.Weibgu) & "', "
                                 strSql = strSql & " gd_jinchal = '" & SqlText(.Jinchal) & "', "
                                 strSql = strSql & " gd_sebugubun = '" & SqlText(.sebuGubun) & "', "
-                                strSql = strSql & " gd_chk = '" & SqlText(chamgochk) & "', "
+                                strSql = strSql & " gd_chk = '" & SqlText(chk) & "', "
                                 strSql = strSql & " gd_okchk = '" & SqlText(okchk) & "', "
                                 strSql = strSql & " gd_jupchk = '" & SqlText(jupchk) & "', "
                                 strSql = strSql & " gd_bscode = '" & SqlText(.bsCode) & "', "
@@ -311,7 +311,7 @@ AND ch_dc <> '1' "
                                 strSql = strSql & " gd_bscode = '" & SqlText(.bsCode) & "', "
                                 ' gd_etc10 is rewritten only when gd_chk ends up "0". Any other
                                 ' gd_chk value keeps the stored etc10.
-                                If Trim(chamgochk) = "0" Then
+                                If Trim(chk) = "0" Then
                                     strSql = strSql & " gd_etc10 = '" & SqlText(.Etc10) & "', "
                                 End If
                                 ' This must stay the last SET item, because it carries no trailing
@@ -333,7 +333,7 @@ AND ch_dc <> '1' "
                                 strSql = strSql & " AND ch_ymd = '" & SqlText(.Ymd) & "' "
                                 strSql = strSql & " AND ch_gubun = '" & SqlText(.Gubun) & "' "
                                 strSql = strSql & " AND ch_sebugubun = '" & SqlText(.sebuGubun) & "' "
-                                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And Microsoft.VisualBasic.UCase(WSREC.Setup183) = "Y" Then
+                                If Trim(Gubun) = "05" And WSREC.SanjaeYn = True And UCase(WSREC.Setup183) = "Y" Then
                                     If Trim(sutakChk) = "1" Then
                                         strSql = strSql & " AND ch_sutakchk = '1' "
                                     Else
@@ -346,7 +346,7 @@ AND ch_dc <> '1' "
                                 ' never after a new insert. The record holds the defaults set
                                 ' above, not the gd_chk, okchk and jupchk values just written.
                                 If Trim(.Gubun) = "03" Then
-                                    InterfaceUpdate(GdRe_SREC)
+                                    InterfaceUpdate(gdR)
                                 End If
                             End If
                         End If

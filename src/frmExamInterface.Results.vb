@@ -16,13 +16,9 @@ Imports GrapeCity.Spreadsheet.Data
 Partial Public Class frmExamInterface
     Inherits DevComponents.DotNetBar.OfficeForm
 
-#Region "Form Level Variables"
-    'SaupInfo
-
-
-    '=======================검사데이터 업데이트 (IF 문이 필요없는 버전 )==========================================================
+    '=======================판독 결과 → prsinf (gd09/breport)==========================================================
     Private Function PandokResult(ByVal Gubun As String, ByVal Saup As String, ByVal nChart As String, ByVal Gymd As String _
-                                  , ByVal ExamNum As String, ByVal Weibchk As String, Optional ByVal nYscode As String = Nothing) As String
+                                  , ByVal ExamNum As String, ByVal Weibgu As String, Optional ByVal nYscode As String = Nothing) As String
         PandokResult = ""
 
         Dim SQL As String = ""
@@ -31,17 +27,15 @@ Partial Public Class frmExamInterface
         SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '09' "
         SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
-        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibchk) & "' "
+        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibgu) & "' "
         ' In MySQL a NULL gd_dc makes this comparison NULL, not true, so rows with NULL in gd_dc
         ' are dropped as well as those flagged '1'.
         SQL = SQL & " AND gd_dc <> '1' "
         SQL = SQL & " ORDER BY gd_ymd DESC, gd_weibgu ASC, gd_gubun ASC "
-        Dim gd_dr As DataTable
-        gd_dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-        If gd_dr.Rows.Count > 0 Then
-            For Each gd_r As DataRow In gd_dr.Rows
-                Dim Sebu As String = Trim(gd_r.Item("gd_sebugubun") & "")
-
+        Dim dtGd As DataTable
+        dtGd = My_SELECT(myCon, SQL, WSREC.DBDir)
+        If dtGd.Rows.Count > 0 Then
+            For Each gd_r As DataRow In dtGd.Rows
                 SQL = " SELECT * FROM breport "
                 SQL = SQL & " WHERE bre_saup = '" & SqlText(Saup) & "' "
                 SQL = SQL & " AND bre_chart = '" & SqlText(nChart) & "' "
@@ -53,25 +47,23 @@ Partial Public Class frmExamInterface
                     SQL = SQL & " AND bre_yscode = '" & SqlText(nYscode) & "' "
                 End If
                 SQL = SQL & " ORDER BY bre_num ASC, bre_weibgu ASC, bre_yuhyung ASC, bre_jinchal ASC, bre_dup ASC "
-                Dim Breport_Dr As DataTable
-                Breport_Dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-                If Breport_Dr.Rows.Count > 0 Then
-                    Dim Tresult As String = ""
-                    For Each BR_dr As DataRow In Breport_Dr.Rows
-                        Dim ScanCode As String = Trim(BR_dr.Item("bre_yscode") & "")
+                Dim dtBreport As DataTable
+                dtBreport = My_SELECT(myCon, SQL, WSREC.DBDir)
+                If dtBreport.Rows.Count > 0 Then
+                    For Each BR_dr As DataRow In dtBreport.Rows
+                        Dim ysCode As String = Trim(BR_dr.Item("bre_yscode") & "")
                         Dim Result As String = Trim(BR_dr.Item("bre_result") & "")
                         If Result <> "" Then
-                            Tresult = Result
                             SQL = " SELECT * FROM prsInf "
                             SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
                             SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                             SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                            SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                            SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
 
                             ' prsInf is always read and written through the "exam" database. The
                             ' source tables use WSREC.DBDir.
-                            Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
-                            If prs_Dr.Rows.Count = 0 Then
+                            Dim dtPrs As DataTable = My_SELECT(myCon, SQL, "exam")
+                            If dtPrs.Rows.Count = 0 Then
                                 If Gubun = "1" Then
                                     ' In check mode each row overwrites the return value. A later
                                     ' row missing from prsInf turns an earlier "Y..." back into
@@ -83,7 +75,7 @@ Partial Public Class frmExamInterface
                                     ' prsTranDtm, start empty.
                                     SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                     SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '', '" & SqlText(Tresult) & "', "
+                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ysCode) & "', '', '" & SqlText(Result) & "', "
                                     SQL = SQL & " '', '', '', '', '', '')"
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
@@ -92,30 +84,30 @@ Partial Public Class frmExamInterface
                                     ' The "Y" prefix marks a row that is already present. If
                                     ' prsTranDtm is empty the return is just "Y", which is still
                                     ' not "".
-                                    PandokResult = "Y" & Trim(prs_Dr.Rows(0).Item("prsTranDtm") & "")
+                                    PandokResult = "Y" & Trim(dtPrs.Rows(0).Item("prsTranDtm") & "")
                                 Else
                                     ' Only the result text changes. prsTranDtm and the other
                                     ' columns on the existing row are left as they were.
                                     SQL = " UPDATE prsInf  SET"
-                                    SQL = SQL & " prsMzhMnt = '" & SqlText(Tresult) & "' "
+                                    SQL = SQL & " prsMzhMnt = '" & SqlText(Result) & "' "
                                     SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
                                     SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                                     SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
                             End If
                         End If
                     Next
                 End If
-                Breport_Dr.Dispose()
+                dtBreport.Dispose()
             Next
         End If
-        gd_dr.Dispose()
+        dtGd.Dispose()
     End Function
-    '=======================검사데이터 업데이트 (IF 문이 들어가는 버전)==========================================================
+    '=======================검사 결과 → prsinf (gd03/la)==========================================================
     Private Function LabInterface(ByVal Gubun As String, ByVal nSaup As String, ByVal nChart As String, ByVal Gymd As String _
-                                  , ByVal ExamNum As String, ByVal Weibchk As String, Optional ByVal nYscode As String = Nothing) As String
+                                  , ByVal ExamNum As String, ByVal Weibgu As String, Optional ByVal nYscode As String = Nothing) As String
         Dim Gd_gubun As String = "03"
 
         LabInterface = ""
@@ -125,14 +117,14 @@ Partial Public Class frmExamInterface
         SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '" & Gd_gubun & "' "
         SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
-        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibchk) & "' "
+        SQL = SQL & " AND gd_weibgu = '" & SqlText(Weibgu) & "' "
         SQL = SQL & " AND gd_dc <> '1'  "
         SQL = SQL & " ORDER BY gd_ymd, gd_weibgu ASC, gd_gubun ASC "
 
-        Dim Gd_Dr As DataTable
-        Gd_Dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-        If Gd_Dr.Rows.Count > 0 Then
-            For Each Gd_R As DataRow In Gd_Dr.Rows
+        Dim dtGd As DataTable
+        dtGd = My_SELECT(myCon, SQL, WSREC.DBDir)
+        If dtGd.Rows.Count > 0 Then
+            For Each Gd_R As DataRow In dtGd.Rows
                 Dim SeBuGubun As String = Trim(Gd_R.Item("gd_sebugubun") & "")
                 Dim Yuhyung As String = Trim(Gd_R.Item("gd_yuhyung") & "")
                 Dim Jinchal As String = Trim(Gd_R.Item("gd_jinchal") & "")
@@ -141,7 +133,7 @@ Partial Public Class frmExamInterface
                 ' table name.
                 SQL = " SELECT * FROM " & CHTABLE & " "
                 SQL = SQL & " WHERE ch_saup = '" & SqlText(nSaup) & "' "
-                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibchk) & "' "
+                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibgu) & "' "
                 SQL = SQL & " AND ch_chart = '" & SqlText(nChart) & "' "
                 SQL = SQL & " AND ch_yuhyung = '" & SqlText(Yuhyung) & "' "
                 SQL = SQL & " AND ch_jinchal = '" & SqlText(Jinchal) & "' "
@@ -155,59 +147,55 @@ Partial Public Class frmExamInterface
                 End If
                 SQL = SQL & " ORDER BY ch_dup1 ASC "
 
-                Dim Ch_Dr As DataTable
-                Ch_Dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-                If Ch_Dr.Rows.Count > 0 Then
+                Dim dtCh As DataTable
+                dtCh = My_SELECT(myCon, SQL, WSREC.DBDir)
+                If dtCh.Rows.Count > 0 Then
 
-                    For Each Ch_R As DataRow In Ch_Dr.Rows
+                    For Each Ch_R As DataRow In dtCh.Rows
                         Dim Dup As Integer = Ch_R.Item("ch_dup1")
-                        Dim ScanCode As String = Trim(Ch_R.Item("ch_yscode") & "")
-                        Dim myung As String = Trim(Ch_R.Item("ch_myung") & "")
+                        Dim ysCode As String = Trim(Ch_R.Item("ch_yscode") & "")
 
                         ' Rows flagged 'M' are fetched by the query above but never go on to the
                         ' la lookup. Only 'J' rows reach it.
-                        If Trim(Trim(Ch_R.Item("ch_mcodegubun") & "")) <> "M" Then
-                            Dim LaSearchKey As String = Trim(nSaup) & "," & Trim(Weibchk) & "," & Trim(nChart) _
+                        If Trim(Ch_R.Item("ch_mcodegubun") & "") <> "M" Then
+                            Dim LaSearchKey As String = Trim(nSaup) & "," & Trim(Weibgu) & "," & Trim(nChart) _
                                                     & "," & Trim(Yuhyung) & "," & Trim(Jinchal) & "," & Trim(Gymd) & "," & Trim(Gd_gubun) & "," & Trim(SeBuGubun)
                             SQL = " SELECT * FROM " & LATABLE & " "
                             ' The key is eight trimmed values joined by seven commas. It equals
                             ' this 34-character prefix only when those values total 27 characters,
                             ' so every part must keep its full stored width.
                             SQL = SQL & " WHERE left(la_key,34)  = '" & SqlText(LaSearchKey) & "' "
-                            SQL = SQL & " AND la_yscode ='" & SqlText(ScanCode) & "' "
+                            SQL = SQL & " AND la_yscode ='" & SqlText(ysCode) & "' "
                             SQL = SQL & " AND la_dc <> '1' "
                             SQL = SQL & " ORDER BY la_dup ASC "
-                            Dim La_DR As DataTable = My_SELECT(myCon, SQL, WSREC.DBDir)
-                            If La_DR.Rows.Count > 0 Then
-                                For Each La_R As DataRow In La_DR.Rows
+                            Dim dtLa As DataTable = My_SELECT(myCon, SQL, WSREC.DBDir)
+                            If dtLa.Rows.Count > 0 Then
+                                For Each La_R As DataRow In dtLa.Rows
                                     Dim SubCode As String = Trim(La_R.Item("la_subcode") & "")
-                                    Dim Submyung As String = Trim(La_R.Item("la_submyung") & "")
                                     Dim Result As String = Trim(La_R.Item("la_values") & "")
                                     ' Only non-empty values are sent. A blank la_values leaves any
                                     ' existing prsInf row untouched.
-                                    If Trim(La_R.Item("la_values") & "") <> "" Then
-                                        Result = Trim(La_R.Item("la_values") & "")
-
+                                    If Result <> "" Then
                                         SQL = " SELECT * FROM prsInf "
                                         SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
                                         SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                                         SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                                        SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                        SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
                                         SQL = SQL & " AND prsLabSubCod = '" & SqlText(SubCode) & "' "
-                                        Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
-                                        If prs_Dr.Rows.Count = 0 Then
+                                        Dim dtPrs As DataTable = My_SELECT(myCon, SQL, "exam")
+                                        If dtPrs.Rows.Count = 0 Then
                                             If Gubun = "1" Then
                                                 LabInterface = ""
                                             Else
                                                 SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                                 SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                                SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '" & SqlText(SubCode) & "', '" & SqlText(Result) & "', "
+                                                SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ysCode) & "', '" & SqlText(SubCode) & "', '" & SqlText(Result) & "', "
                                                 SQL = SQL & " '', '', '', '', '', '')"
                                                 My_EXECUTE(myCon, SQL, "exam")
                                             End If
                                         Else
                                             If Gubun = "1" Then
-                                                LabInterface = "Y" & Trim(prs_Dr.Rows(0).Item("prsTranDtm") & "")
+                                                LabInterface = "Y" & Trim(dtPrs.Rows(0).Item("prsTranDtm") & "")
                                                 ' In check mode the first row already in prsInf ends
                                                 ' the whole search, and its "Y" answer is returned.
                                                 ' Later rows are not looked at.
@@ -218,28 +206,28 @@ Partial Public Class frmExamInterface
                                                 SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
                                                 SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                                                 SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                                                SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                                SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
                                                 SQL = SQL & " AND prsLabSubCod = '" & SqlText(SubCode) & "' "
                                                 My_EXECUTE(myCon, SQL, "exam")
                                             End If
                                         End If
-                                        prs_Dr.Dispose()
+                                        dtPrs.Dispose()
                                     End If
                                 Next
                             End If
-                            La_DR.Dispose()
+                            dtLa.Dispose()
                         End If
                     Next
                 End If
-                Ch_Dr.Dispose()
+                dtCh.Dispose()
             Next
         End If
-        Gd_Dr.Dispose()
+        dtGd.Dispose()
 OutCall:
     End Function
-    '=======================검사데이터 업데이트 (IF 문이 들어가는 버전)==========================================================
+    '=======================검사 결과 → prsinf (gd03/ch_values)==========================================================
     Private Function LabResult(ByVal Gubun As String, ByVal nSaup As String, ByVal nChart As String, ByVal Gymd As String _
-                               , ByVal ExamNum As String, ByVal Weibchk As String, Optional ByVal nYscode As String = Nothing) As String
+                               , ByVal ExamNum As String, ByVal Weibgu As String, Optional ByVal nYscode As String = Nothing) As String
         Dim Gd_gubun As String = "03"
 
         LabResult = ""
@@ -250,20 +238,20 @@ OutCall:
         SQL = SQL & " AND gd_chart = '" & SqlText(nChart) & "'   "
         SQL = SQL & " AND gd_gubun = '" & Gd_gubun & "' "
         SQL = SQL & " AND gd_ymd = '" & SqlText(Gymd) & "' "
-        SQL = SQL & " ANd gd_weibgu = '" & SqlText(Weibchk) & "' "
+        SQL = SQL & " ANd gd_weibgu = '" & SqlText(Weibgu) & "' "
         SQL = SQL & " AND gd_dc <> '1' "
         SQL = SQL & " ORDER BY gd_ymd, gd_weibgu ASC, gd_gubun ASC "
 
-        Dim Gd_Dr As DataTable
-        Gd_Dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-        If Gd_Dr.Rows.Count > 0 Then
-            For Each Gd_R As DataRow In Gd_Dr.Rows
+        Dim dtGd As DataTable
+        dtGd = My_SELECT(myCon, SQL, WSREC.DBDir)
+        If dtGd.Rows.Count > 0 Then
+            For Each Gd_R As DataRow In dtGd.Rows
                 Dim SeBuGubun As String = Trim(Gd_R.Item("gd_sebugubun") & "")
                 Dim Yuhyung As String = Trim(Gd_R.Item("gd_yuhyung") & "")
 
                 SQL = " SELECT * FROM " & CHTABLE & " "
                 SQL = SQL & " WHERE ch_saup = '" & SqlText(nSaup) & "' "
-                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibchk) & "' "
+                SQL = SQL & " AND ch_weibgu = '" & SqlText(Weibgu) & "' "
                 SQL = SQL & " AND ch_chart = '" & SqlText(nChart) & "' "
                 SQL = SQL & " AND ch_yuhyung = '" & SqlText(Yuhyung) & "' "
                 SQL = SQL & " AND ch_ymd = '" & SqlText(Gymd) & "' "
@@ -275,12 +263,12 @@ OutCall:
                 End If
                 SQL = SQL & " ORDER BY ch_ymd DESC, ch_weibgu ASC, ch_yuhyung ASC, ch_jinchal ASC, ch_dup1 ASC, ch_dup ASC "
 
-                Dim Ch_Dr As DataTable
-                Ch_Dr = My_SELECT(myCon, SQL, WSREC.DBDir)
-                If Ch_Dr.Rows.Count > 0 Then
+                Dim dtCh As DataTable
+                dtCh = My_SELECT(myCon, SQL, WSREC.DBDir)
+                If dtCh.Rows.Count > 0 Then
 
-                    For Each Ch_R As DataRow In Ch_Dr.Rows
-                        Dim ScanCode As String = Trim(Ch_R.Item("ch_yscode") & "")
+                    For Each Ch_R As DataRow In dtCh.Rows
+                        Dim ysCode As String = Trim(Ch_R.Item("ch_yscode") & "")
                         Dim Sub_Code As String = Trim(Ch_R.Item("ch_subcode") & "")
                         If Trim(Ch_R.Item("ch_values") & "") <> "" Then
                             Dim Result As String = Trim(Ch_R.Item("ch_values") & "")
@@ -289,17 +277,17 @@ OutCall:
                             SQL = SQL & " WHERE prsAcpDte ='" & SqlText(Gymd) & "' "
                             SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                             SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                            SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                            SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
                             SQL = SQL & " AND prsLabSubCod = '" & SqlText(Sub_Code) & "' "
 
-                            Dim prs_Dr As DataTable = My_SELECT(myCon, SQL, "exam")
-                            If prs_Dr.Rows.Count = 0 Then
+                            Dim dtPrs As DataTable = My_SELECT(myCon, SQL, "exam")
+                            If dtPrs.Rows.Count = 0 Then
                                 If Gubun = "1" Then
                                     LabResult = ""
                                 Else
                                     SQL = " REPLACE INTO prsInf (prsAcpDte, prsExmNum, prsOcmNum, prsLabCod, prsLabSubCod, prsMzhMnt, "
                                     SQL = SQL & " prsAcpCod, prsAcpNum, prsSpmCod, prsChkDte, prsTranFlg, prsTranDtm) VALUES ( "
-                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ScanCode) & "', '" & SqlText(Sub_Code) & "', '" & SqlText(Result) & "', "
+                                    SQL = SQL & " '" & SqlText(Gymd) & "', '" & SqlText(ExamNum) & "', '" & SqlText(nChart) & "', '" & SqlText(ysCode) & "', '" & SqlText(Sub_Code) & "', '" & SqlText(Result) & "', "
                                     SQL = SQL & " '', '', '', '', '', '')"
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
@@ -307,41 +295,41 @@ OutCall:
                                 ' Same as in PandokResult: a later row with no prsInf match resets
                                 ' the return value to "".
                                 If Gubun = "1" Then
-                                    LabResult = "Y" & Trim(prs_Dr.Rows(0).Item("prsTranDtm") & "")
+                                    LabResult = "Y" & Trim(dtPrs.Rows(0).Item("prsTranDtm") & "")
                                 Else
                                     SQL = " UPDATE prsInf  SET"
                                     SQL = SQL & " prsMzhMnt = '" & SqlText(Result) & "' "
                                     SQL = SQL & " WHERE prsAcpDte = '" & SqlText(Gymd) & "' "
                                     SQL = SQL & " AND prsExmNum = '" & SqlText(ExamNum) & "' "
                                     SQL = SQL & " AND prsOcmNum = '" & SqlText(nChart) & "' "
-                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ScanCode) & "' "
+                                    SQL = SQL & " AND prsLabCod = '" & SqlText(ysCode) & "' "
                                     SQL = SQL & " AND prsLabSubCod = '" & SqlText(Sub_Code) & "' "
                                     My_EXECUTE(myCon, SQL, "exam")
                                 End If
                             End If
-                            prs_Dr.Dispose()
+                            dtPrs.Dispose()
                         End If
                     Next
 
                 End If
-                Ch_Dr.Dispose()
+                dtCh.Dispose()
             Next
         End If
-        Gd_Dr.Dispose()
+        dtGd.Dispose()
     End Function
     '=======================접수를 입력한다=============================
     Private Sub JrSave(ByVal Ymd As String)
         Dim SQL As String
 
-        Dim nJr_auto As String = ""
-        ' nJr_auto is filled by reference. Chojae is replaced only when a positive number comes
+        Dim jrChojae As String = ""
+        ' jrChojae is filled by reference. Chojae is replaced only when a positive number comes
         ' back; otherwise the value already in exR stays, and nAuto is still written as jr_auto.
         Dim nAuto As Double = jrAutoSeek(JRTABLE _
                        , exR.Saup, exR.Weibgu, exR.Chart, exR.Yuhyung, exR.Jinchal _
-                       , Ymd, "", "", "", nJr_auto)
+                       , Ymd, "", "", "", jrChojae)
 
         If nAuto > 0 Then
-            exR.Chojae = nJr_auto
+            exR.Chojae = jrChojae
         End If
 
         ' REPLACE removes any row with the same key before inserting. The column list and the
@@ -372,6 +360,5 @@ OutCall:
         SQL = SQL & " '', '', '', '0', '', '', '', '', '', '', '', '', '', '" & SqlText(WSREC.Setup237) & "', '" & SqlText(exR.BirthDay) & "' ) "
         My_EXECUTE(myCon, SQL, WSREC.JinryoDir & exR.Saup)
     End Sub
-#End Region
 
 End Class

@@ -24,7 +24,7 @@ Partial Public Class frmExamInterface
     Dim JYTABLE As String
     Dim SYTABLE As String
     Dim LATABLE As String
-    Dim lblChart As String
+    Dim lastChart As String
 
     Private components As System.ComponentModel.IContainer
 
@@ -57,7 +57,6 @@ Partial Public Class frmExamInterface
     Public Function firstSetting()
         If Trim(esR.autoAccept) = "1" Then
             Timer1.Start()
-        Else
         End If
         Return True
     End Function
@@ -111,9 +110,10 @@ Partial Public Class frmExamInterface
         '점검테이블
         TableVariableSet(Ymd)
 
-        ' The four jinryo tables live under the clinic folder, pininf, pslinf, prsinf and codinf
-        ' under "exam", and ch and la under DBDir. Every reader below depends on this split.
-        Dim path As String = wsRec.JinryoDir + esR.Saup
+        ' The four jinryo tables are in the treatment database (WSREC.JinryoDir & Saup), pininf,
+        ' pslinf, prsinf and codinf in "exam", and ch and la in DBDir. Every reader below depends
+        ' on this split.
+        Dim path As String = WSREC.JinryoDir + esR.Saup
         Dim tblList As New List(Of pelnodexVarSetup.clsVarSetup.CreateTableRecord)
         tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(path, JRTABLE, "jinryo"))
         tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(path, JYTABLE, "jinryo"))
@@ -125,8 +125,8 @@ Partial Public Class frmExamInterface
         tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord("exam", "prsinf", ""))
         tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord("exam", "codinf", ""))
 
-        tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(wsRec.DBDir, CHTABLE, "support"))
-        tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(wsRec.DBDir, LATABLE, "support"))
+        tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, CHTABLE, "support"))
+        tblList.Add(New pelnodexVarSetup.clsVarSetup.CreateTableRecord(WSREC.DBDir, LATABLE, "support"))
 
         TableCreate(myCon, tblList)
     End Sub
@@ -181,8 +181,8 @@ Partial Public Class frmExamInterface
 
     Private Sub InjukOrderList()
         Dim Ymd = ExamDatePicker.Value.ToString("yyyyMMdd")
-        Dim gYmdNum As String = ""
-        Dim gYmdNam As String = ""
+        Dim prevExamKey As String = ""
+        Dim prevPersonKey As String = ""
         sprKicho.Sheets(0).RowCount = 0
 
         ' LEFT JOIN gives one row per order. A person with no order still gets one row, with empty
@@ -222,21 +222,21 @@ Partial Public Class frmExamInterface
                     pinInf.mdcTyp = Trim(dr("pinmdctyp") & "")
                     pinInf.dtlAdr = Trim(dr("pindtladr") & "")
 
-                    Dim gYmdNum_T As String = String.Format("{0}|{1}", pinInf.acpDte, pinInf.exmNum)
+                    Dim examKey As String = String.Format("{0}|{1}", pinInf.acpDte, pinInf.exmNum)
                     ' A person's header row is added only when "date|exam number" differs from the
                     ' previous row's. Following rows for the same key add only order rows under
                     ' it.
-                    If gYmdNum = "" OrElse gYmdNum_T <> gYmdNum Then
+                    If prevExamKey = "" OrElse examKey <> prevExamKey Then
                         i += 1
                         .RowCount += 1
 
-                        Dim gYmdNam_T = pinInf.acpDte & pinInf.exmNum & pinInf.patNam & pinInf.resNum
-                        Dim Chk = gYmdNam = "" Or gYmdNam_T <> gYmdNam
+                        Dim personKey = pinInf.acpDte & pinInf.exmNum & pinInf.patNam & pinInf.resNum
+                        Dim isNewPerson = prevPersonKey = "" Or personKey <> prevPersonKey
 
                         ' Every row, including order rows, carries the person's record in its Tag.
                         ' Any selected row can find its person this way.
                         .Cells(i, 0).Tag = pinInf
-                        If Chk Then
+                        If isNewPerson Then
                             .Cells(i, .Columns("접수일자").Index).Value = getDate(pinInf.acpDte, Date.MinValue).ToString("yyyy-MM-dd")
                             .Cells(i, .Columns("일련번호").Index).Value = pinInf.exmNum
                             .Cells(i, .Columns("차트번호").Index).Value = pinInf.ocmNum
@@ -255,9 +255,9 @@ Partial Public Class frmExamInterface
                         .Cells(i, .Columns("DelFlag").Index).Value = pinInf.mdcTyp
                         .Cells(i, .Columns("Auto").Index).Value = pinInf.dtlAdr
 
-                        gYmdNam = gYmdNam_T
+                        prevPersonKey = personKey
                     End If
-                    gYmdNum = gYmdNum_T
+                    prevExamKey = examKey
                     Dim pslInf As New pslInfRecord
                     pslInf.odrCod = Trim(dr("pslodrcod") & "")
                     ' An empty order code means the join found no order for this person, so no
@@ -267,7 +267,6 @@ Partial Public Class frmExamInterface
                         pslInf.odrDay = Trim(dr("pslodrday") & "")
                         pslInf.odrTms = Trim(dr("pslodrtms") & "")
                         pslInf.delFlg = Trim(dr("psldelflg") & "")
-                        pslInf.tranFlg = Trim(dr("psltranflg") & "")
                         pslInf.tranAuto = (dr("psltranauto"))
                         i += 1
                         .RowCount += 1
@@ -334,8 +333,8 @@ Partial Public Class frmExamInterface
                 TableCheck(Ymd)
                 InjukReceive(Ymd)
                 OrderReceive(Ymd)
-                ' False here and True in btnClick_Click is the only difference between the
-                ' automatic send and the manual one.
+                ' JiwonResultSend never reads ReSend, so False here and True in btnClick_Click
+                ' send the same way. isRunning being True here only skips the completion message.
                 JiwonResultSend(Ymd, False)
                 _tickCounter = 0
             End If
@@ -397,7 +396,7 @@ Partial Public Class frmExamInterface
                 Dim pinInf As New pinInfRecord
                 pinInf.exmNum = Trim(dr("pinexmnum") & "")
                 pinInf.patNam = Trim(dr("pinpatnam") & "")
-                pinInf.resNum = Trim(dr("pinresnum") & "")?.Replace("-", "") '주민번호에 하이픈이 포함되어서 들어옴 230510
+                pinInf.resNum = Trim(dr("pinresnum") & "").Replace("-", "") '주민번호에 하이픈이 포함되어서 들어옴 230510
                 pinInf.insCod = Trim(dr("pininscod") & "")
                 pinInf.phnNum = Trim(dr("pinphnnum") & "")
                 pinInf.hpnNum = Trim(dr("pinhpnnum") & "")
@@ -407,14 +406,14 @@ Partial Public Class frmExamInterface
                 pinInf.dtlAdr = Trim(dr("pindtladr") & "") 'auto
                 ' Insurance code "4" maps to "04". Every other code, including empty, maps to
                 ' "06".
-                Dim ocmTyp As String = If(pinInf.insCod = "4", "04", "06")
+                Dim Yuhyung As String = If(pinInf.insCod = "4", "04", "06")
 
                 'BH 워승이에 있는지 체크
                 sql = String.Format("SELECT wj_auto, wj_chart, wj_suname, {0} FROM wj 
                         WHERE wj_jumin = ", Decryptsql("wj_jumin", "wjjumin")) & Encryptsql(pinInf.resNum) & " 
                         AND wj_suname = '" & MySqlHelper.EscapeString(pinInf.patNam) & "' 
                         ORDER BY wj_lymd  DESC "
-                Dim dt2 = My_SELECT(myCon, sql, wsRec.DBDir)
+                Dim dt2 = My_SELECT(myCon, sql, WSREC.DBDir)
                 If dt2.Rows.Count > 0 Then
                     Dim wjAuto As Integer = dt2.Rows(0)("wj_auto")
                     Dim wjChart As String = Trim(dt2.Rows(0)("wj_chart") & "")
@@ -423,7 +422,7 @@ Partial Public Class frmExamInterface
                     '-----------국가암검진정보-----------
                     KitaInfoUpdate(wjAuto, wjChart, pinInf)
 
-                    BhUpdate(wjAuto, wjChart, wjSuNam, wjJumin, ocmTyp, Ymd)
+                    BhUpdate(wjAuto, wjChart, wjSuNam, wjJumin, Yuhyung, Ymd)
 
                     ' The matched chart number is written back to every pininf row for this person
                     ' on this date.
@@ -437,7 +436,7 @@ Partial Public Class frmExamInterface
                     SendFlagUpdate(1, Ymd, pinInf.exmNum, pinInf.patNam, pinInf.resNum, wjChart, "", "")
                 Else
                     '--------------Kitanet에서 받은 환자정보를 워승이에 신규환자로 저장--------------
-                    NewChartSave(Ymd, pinInf, ocmTyp)
+                    NewChartSave(Ymd, pinInf, Yuhyung)
                 End If
                 dt2.Dispose()
             Next
