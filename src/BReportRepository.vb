@@ -3,7 +3,7 @@ Imports pelnodexModCommon.modCommon
 Public Class BReportRepository
 
     ''' <summary>
-    ''' Sets bre_dc to '1' only for rows matching order, code and exact bre_ymd that are not already
+    ''' Sets bre_dc to '1' only for rows matching visit, code and exact bre_ymd that are not already
     ''' marked.
     ''' </summary>
     Public Shared Sub UpdateDC(jrAuto As Long, ysCode As String, ymd As String)

@@ -3,7 +3,7 @@ Imports pelnodexModCommon.modCommon
 Public Class BloodOutRepository
 
     ''' <summary>
-    ''' Sets bo_dc to '1' for this order and code; ymd must equal the 8 characters of bo_key from
+    ''' Sets bo_dc to '1' for this visit and code; ymd must equal the 8 characters of bo_key from
     ''' position 21. Rows already marked are skipped.
     ''' </summary>
     Public Shared Sub UpdateDC(jrAuto As Long, ysCode As String, ymd As String)

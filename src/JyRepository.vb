@@ -18,11 +18,10 @@ Public Class JyRepository
     ''' with AND, so it follows an existing WHERE clause.
     ''' </summary>
     Public Shared Function GetJyRecordFromCode(database As String, jyTbl As String, jrAuto As Long, ysCode As String) As jyRecord
-        Dim model = JyData.GetModel(database, jyTbl, JyFields, $"
+        Return JyData.GetModel(database, jyTbl, JyFields, $"
             AND jy_jrauto = {jrAuto}
             AND jy_yscode = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ysCode, ""))}'
             AND jy_dc <> '1' ")
-        Return model
     End Function
 
     ''' <summary>
@@ -32,13 +31,12 @@ Public Class JyRepository
     Public Shared Function GetJyListMcSubCodes(database As String, jyTbl As String, jrAuto As Long, ysCode As String, mcAuto As Integer) _
                                                As List(Of jyRecord)
 
-        Dim list = JyData.GetList(database, jyTbl, JyFields, $"
+        Return JyData.GetList(database, jyTbl, JyFields, $"
             AND jy_jrauto = {jrAuto}
             AND jy_yscode <> '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ysCode, ""))}'
             AND jy_dc <> '1'
             AND jy_gu <> 'M'
             AND jy_mcauto = {mcAuto} ")
-        Return list
     End Function
 
     ''' <summary>

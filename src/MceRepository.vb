@@ -7,8 +7,8 @@ Public Class MceRepository
     ''' used.
     ''' </summary>
     Public Shared Function GetMceIndex(ysCode As String) As String
-        Dim listA = GetList("1", $"AND mce_code= '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ysCode, ""))}' AND mce_index = 'C'", False)
-        If listA.Count > 0 Then Return "C"
+        Dim cRows = GetList("1", $"AND mce_code= '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ysCode, ""))}' AND mce_index = 'C'", False)
+        If cRows.Count > 0 Then Return "C"
         Return "A"
     End Function
 
@@ -18,8 +18,7 @@ Public Class MceRepository
     ''' </summary>
     Public Shared Function GetYsCodes(ysCode As String) As List(Of String)
         Dim list = GetList("mce_yscode", $"AND mce_code= '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ysCode, ""))}' AND mce_index = '{GetMceIndex(ysCode)}' ", False)
-        Dim ysCodes As List(Of String) = list.Select(Function(x) x.yscode).ToList
-        Return ysCodes
+        Return list.Select(Function(x) x.yscode).ToList
     End Function
 
 End Class

@@ -9,12 +9,10 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmExamInterface
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    'Windows Form 디자이너에 필요합니다.
-
     ''' <summary>
-    ''' Marks every record tied to one visit as deleted. The Auto argument is not read; jyR.Auto is
-    ''' used instead. Most updates skip rows already flagged, so calling this twice does not rewrite
-    ''' them.
+    ''' Marks every record tied to one order line (jyR.Auto) as deleted. The Auto argument is not
+    ''' read; jyR.Auto is used instead. Most updates skip rows already flagged, so calling this twice
+    ''' does not rewrite them.
     ''' </summary>
     Private Sub OneDeleteUpdate(ByVal jyR As jyRecord, ByVal Auto As String)
         Dim strSQL As String
@@ -35,7 +33,7 @@ Partial Public Class frmExamInterface
             strSQL = " UPDATE breport SET "
             strSQL += " bre_dc = '1' "
             strSQL &= " WHERE bre_jrauto =" & jyR.jrAuto & " "
-            strSQL &= " AND bre_ymd = '" & MySqlHelper.EscapeString(jyR.Ymd & "") & "' "
+            strSQL &= " AND bre_ymd = '" & SqlText(jyR.Ymd) & "' "
             strSQL &= " AND bre_jyauto = " & jyR.Auto & " "
             strSQL += " AND bre_dc <> '1' "
 
@@ -56,71 +54,72 @@ Partial Public Class frmExamInterface
             LabDeleteCheck(strLaKey)
         End If
 
-        ' The blood-pressure output is kept only for hCode "08" with mCode 30, 31 or 32.
+        ' Blood test output (bloodout) rows are marked deleted only for hCode "08" with mCode 30,
+        ' 31 or 32.
         If jyR.hCode = "08" And (jyR.mCode = "30" Or jyR.mCode = "31" Or jyR.mCode = "32") Then
             strSQL = " UPDATE bloodout SET "
             strSQL += " bo_dc = '1' "
             strSQL &= " WHERE bo_jrauto = " & jyR.jrAuto & " "
             ' The 8 characters starting at the 21st character of bo_key must equal the visit's
             ' Ymd.
-            strSQL &= " AND MID(bo_key, 21, 8) = '" & MySqlHelper.EscapeString(jyR.Ymd & "") & "' "
+            strSQL &= " AND MID(bo_key, 21, 8) = '" & SqlText(jyR.Ymd) & "' "
             strSQL &= " AND bo_jyauto = " & jyR.Auto & " "
             strSQL += " AND bo_dc <> '1' "
 
             My_EXECUTE(myCon, strSQL, WSREC.DBDir)
         End If
 
-        Dim usedFileTEMP As String = WSREC.JinryoDir & esR.Saup
+        Dim jinryoDb As String = WSREC.JinryoDir & esR.Saup
         strSQL = " UPDATE " & SYTABLE & " SET "
         strSQL += " sy_dc = '1', "
         ' now() is written as 14 digits, yyyyMMddHHmmss. This update has no sy_dc <> '1' filter,
         ' so a repeat call overwrites the delete time and user.
         strSQL += " sy_deletetime = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), "
-        strSQL &= " sy_deleteuser = '" & MySqlHelper.EscapeString(User & "") & "' "
+        strSQL &= " sy_deleteuser = '" & SqlText(User) & "' "
         strSQL &= " WHERE sy_jyauto = " & jyR.Auto & " "
 
-        My_EXECUTE(myCon, strSQL, usedFileTEMP)
+        My_EXECUTE(myCon, strSQL, jinryoDb)
 
         strSQL = " UPDATE " & JYTABLE & " SET "
         strSQL += " jy_dc = '1', "
         strSQL += " jy_dcdate = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), "
-        strSQL &= " jy_dcuser = '" & MySqlHelper.EscapeString(User & "") & "' "
+        strSQL &= " jy_dcuser = '" & SqlText(User) & "' "
         strSQL += " WHERE jy_jrauto = " & jyR.jrAuto & " "
         strSQL += " AND jy_auto = " & jyR.Auto & " "
         strSQL += " AND jy_dc <> '1' "
 
-        My_EXECUTE(myCon, strSQL, usedFileTEMP)
+        My_EXECUTE(myCon, strSQL, jinryoDb)
 
     End Sub
 
     ''' <summary>
-    ''' Flags the gd row only when every chart row of this kind for the patient is already deleted.
+    ''' Flags the gd row only when every ch row with this bCode for the visit is already deleted.
     ''' </summary>
     Private Sub GdUpdate(ByVal jyR As jyRecord, ByVal Auto As String)
         Dim strSQL As String
         Dim Table As String
         Dim GdAuto As Double
-        Dim Temp As Integer
-        Dim DataSet As DataTable
+        Dim dcCount As Integer
+        Dim chRows As DataTable
 
         strSQL = " SELECT * FROM " & CHTABLE
         strSQL &= " WHERE ch_jrauto = " & jyR.jrAuto & " "
-        strSQL &= " AND ch_gubun = '" & MySqlHelper.EscapeString(jyR.bCode & "") & "' "
+        strSQL &= " AND ch_gubun = '" & SqlText(jyR.bCode) & "' "
 
-        DataSet = My_SELECT(myCon, strSQL, WSREC.DBDir)
+        chRows = My_SELECT(myCon, strSQL, WSREC.DBDir)
 
 
-        If DataSet.Rows.Count > 0 Then
-            For Each row As DataRow In DataSet.Rows
+        If chRows.Rows.Count > 0 Then
+            For Each row As DataRow In chRows.Rows
                 If Trim(row("ch_dc") & "") = "1" Then
-                    Temp = Temp + 1
+                    dcCount = dcCount + 1
                     GdAuto = row("ch_gdauto")
                 End If
 
-                ' Temp can equal the row count only on the last row, and only if all rows were
-                ' flagged. For example, 3 rows all with ch_dc = '1' reach Temp = 3 on the third
+                ' dcCount can equal the row count only on the last row, and only if all rows were
+                ' flagged. For example, 3 rows all with ch_dc = '1' reach dcCount = 3 on the third
                 ' row and run one update. One unflagged row means no update.
-                If DataSet.Rows.Count = Temp Then
+                If chRows.Rows.Count = dcCount Then
                     ' The table name comes from bCode, so bCode "03" gives table gd03.
                     Table = "gd" & jyR.bCode
                     strSQL = " UPDATE " & Table
@@ -134,7 +133,7 @@ Partial Public Class frmExamInterface
             Next
         End If
 
-        DataSet.Dispose()
+        chRows.Dispose()
     End Sub
 
 
@@ -152,11 +151,11 @@ Partial Public Class frmExamInterface
         strSQL &= " AND UCASE(ifnull(pslTranFlg,'')) = 'S' "
         strSQL &= " AND ifnull(pslDelFlg, '') <>  'D' "
 
-        Dim DataSet As DataTable
+        Dim pslRows As DataTable
         Dim rc As Integer
-        DataSet = My_SELECT(myCon, strSQL, "exam")
+        pslRows = My_SELECT(myCon, strSQL, "exam")
 
-        With DataSet
+        With pslRows
             If .Rows.Count > 0 Then
                 Dim sh As SheetView
 
@@ -223,7 +222,7 @@ Partial Public Class frmExamInterface
         result = False
 
         strSQL = " SELECT *, " & Decryptsql("wj_jumin", "wjjumin") & ", wj_enctype FROM wj "
-        strSQL &= " WHERE wj_chart = '" & MySqlHelper.EscapeString(nChart & "") & "' "
+        strSQL &= " WHERE wj_chart = '" & SqlText(nChart) & "' "
 
         Dim ds As DataTable
         ds = My_SELECT(myCon, strSQL, WSREC.DBDir)

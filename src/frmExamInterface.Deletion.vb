@@ -74,14 +74,14 @@ Partial Public Class frmExamInterface
 
     Public Sub JnSave(Ymd As String)
         Dim query As String
-        Dim piboName As String = " "
+        Dim jungNo As String = " "
         Dim jongbl As String = " "
 
         query = " REPLACE INTO " & JNTABLE & " "
         query = query & " ( jn_saup, jn_weibgu, jn_chart, jn_yuhyung, jn_jinchal, jn_saupkiho, jn_suname, jn_jumin, jn_jungno, jn_piboname, jn_jongbl, jn_username, jn_enctype ) "
         query = query & " VALUES ( "
         query = query & " '" & exR.Saup & "', '" & exR.Weibgu & "', '" & exR.Chart & "', '" & exR.Yuhyung & "', '" & exR.Jinchal & "', '" & SaupKiho & "', '" & exR.Suname & "', "
-        query = query & " " & Encryptsql(exR.Jumin) & ", '" & Strings.Left(piboName, 13) & "', '" & exR.Suname & "', '" & jongbl & "', '" & User & "', '" & WSREC.Setup237 & "' ) "
+        query = query & " " & Encryptsql(exR.Jumin) & ", '" & Strings.Left(jungNo, 13) & "', '" & exR.Suname & "', '" & jongbl & "', '" & User & "', '" & WSREC.Setup237 & "' ) "
         Call My_EXECUTE(myCon, query, WSREC.JinryoDir & exR.Saup)
     End Sub
 
@@ -128,12 +128,12 @@ Partial Public Class frmExamInterface
             Call My_EXECUTE(myCon, query, WSREC.JinryoDir & esR.Saup)
 
 
-            Dim dayJin As String = pinOcmNum
-            If IsNumeric(Trim(dayJin)) Then
-                dayJin = CStr(1000 * ((CLng(dayJin) \ 1000) + 1))
-                dayJin = CStr(sFormat(dayJin, "00000000"))
+            Dim chartBlock As String = pinOcmNum
+            If IsNumeric(Trim(chartBlock)) Then
+                chartBlock = CStr(1000 * ((CLng(chartBlock) \ 1000) + 1))
+                chartBlock = sFormat(chartBlock, "00000000")
             End If
-            delTBL = "d" & dayJin
+            delTBL = "d" & chartBlock
             Call TableCreate(myCon, "history", WSREC.DBDir, delTBL)
             query = " DELETE FROM " & delTBL & ""
             query = query & " WHERE dd_chart = '" & pinOcmNum & "' "
@@ -307,8 +307,8 @@ Partial Public Class frmExamInterface
             "," & jyR.Jinchal & "," & jyR.Ymd & ",03,01"
     End Function
 
-    Private Sub McDelete(jyRr As clsCalculateStructure.jyRecord)
-        Dim McDeleteLogicObj As New McDeleteLogic(Me, jyRr)
+    Private Sub McDelete(jyR As clsCalculateStructure.jyRecord)
+        Dim McDeleteLogicObj As New McDeleteLogic(Me, jyR)
         McDeleteLogicObj.Delete()
     End Sub
 

@@ -7,8 +7,7 @@ Partial Public Class frmExamInterface
     Public Class McDeleteLogic
         Private ReadOnly view As frmExamInterface
         Private ReadOnly _jyR As jyRecord
-        Private jinDB As String = modCommon.WSREC.JinryoDir & modExamInterface.esR.Saup
-        Private jyRecords As New List(Of jyRecord)
+        Private jinDB As String = WSREC.JinryoDir & esR.Saup
 
         Public Sub New(view As frmExamInterface, jyR As jyRecord)
             Me.view = view
@@ -60,12 +59,12 @@ Partial Public Class frmExamInterface
                 Dim ysCodes = MceRepository.GetYsCodes(_jyR.ysCode)
                 If ysCodes.Count > 0 Then
                     For Each ysCode In ysCodes
-                        Dim jyR1 = JyRepository.GetJyRecordFromCode(jinDB, view.JYTABLE, _jyR.jrAuto, ysCode)
+                        Dim subJyR = JyRepository.GetJyRecordFromCode(jinDB, view.JYTABLE, _jyR.jrAuto, ysCode)
                         ' Unlike the ordered item itself, a sub-item is kept only when its lookup
                         ' returns Auto above zero, so codes without such a row under this jrAuto
                         ' are skipped.
-                        If jyR1.Auto > 0 Then
-                            myJyRecords.Add(jyR1)
+                        If subJyR.Auto > 0 Then
+                            myJyRecords.Add(subJyR)
                         End If
                     Next
                 End If

@@ -4,9 +4,9 @@ Imports pelnodexModComRecord
 Partial Public Class frmExamInterface
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private Function JySave(ByVal Ymd As String, ByVal Auto As Double, ByVal Dup As Integer, ByVal mcAuto As Integer) As Double
+    Private Function JySave(ByVal Ymd As String, ByVal JrAuto As Double, ByVal Dup As Integer, ByVal mcAuto As Integer) As Double
         Dim SqlStr As String
-        Dim Sql As Double
+        Dim newJyAuto As Double
         With exjyR
             ' The column list and the VALUES list must stay in the same order and have the same
             ' length. Adding a column means adding its value at the matching position below.
@@ -21,9 +21,8 @@ Partial Public Class frmExamInterface
             SqlStr = SqlStr + " jy_etc9, jy_etc10, jy_etc11, jy_etc12, jy_etc13, jy_etc14, jy_etc15 )"
 
             SqlStr = SqlStr + " VALUES ( "
-            ' jy_auto is given as NULL so MySQL assigns it. Auto is the visit id and is stored in
-            ' jy_jrauto.
-            SqlStr = SqlStr + " NULL, " & Auto & ", '" & SqlText(.Saup) & "', '" & SqlText(.Weibgu) & "', '" & SqlText(.Chart) & "', '" & SqlText(.Yuhyung) & "', "
+            ' jy_auto is given as NULL so MySQL assigns it.
+            SqlStr = SqlStr + " NULL, " & JrAuto & ", '" & SqlText(.Saup) & "', '" & SqlText(.Weibgu) & "', '" & SqlText(.Chart) & "', '" & SqlText(.Yuhyung) & "', "
             ' With Ymd in yyyymmdd form, characters 7 and 8 are the day, which goes to jy_dd.
             SqlStr = SqlStr + " '" & SqlText(.Jinchal) & "', '" & SqlText(Mid(Ymd, 7, 2)) & "', '" & SqlText(Ymd) & "', " & Dup & ", " & mcAuto & ", '" & SqlText(.ysCode) & "', "
             ' Danga, Jumsu and the other numeric fields are concatenated without quotes, so they
@@ -38,13 +37,14 @@ Partial Public Class frmExamInterface
             SqlStr = SqlStr + " '', '', '', '', NULL, NULL, NULL, NULL, NULL, NULL, '', '', '', '', '', '', '', '', '', '', '', "
             SqlStr = SqlStr + " '', '', '', '', '' ) "
 
-            ' Whatever My_EXECUTE puts into Sql is returned, and callers use it as the order id.
-            pelnodexModCommon.modCommon.My_EXECUTE(pelnodexModCommon.modCommon.myCon, SqlStr, pelnodexModCommon.modCommon.WSREC.JinryoDir & .Saup, Sql)
-            Return Sql
+            ' Whatever My_EXECUTE puts into newJyAuto is returned, and callers use it as the order
+            ' id.
+            My_EXECUTE(myCon, SqlStr, WSREC.JinryoDir & .Saup, newJyAuto)
+            Return newJyAuto
         End With
     End Function
 
-    Private Sub SySave(ByVal Ymd As String, ByVal Auto As Double, ByVal jyAuto As Double, ByVal Dup As Integer)
+    Private Sub SySave(ByVal Ymd As String, ByVal JrAuto As Double, ByVal jyAuto As Double, ByVal Dup As Integer)
         Dim SqlStr As String
         Dim mNow As String
         mNow = ServerTimeSeek()
@@ -158,7 +158,7 @@ Partial Public Class frmExamInterface
             chR.subMyung = ""
             ' A relation row is marked as outsourced only for bCode 03 orders whose dpGubun is 01
             ' with a dpCode above zero.
-            If Trim(chR.Gubun) = "03" And Trim(.dpGubun) = "01" And Val(.dpCode) > "0" Then
+            If Trim(chR.Gubun) = "03" And Trim(.dpGubun) = "01" And Val(.dpCode) > 0 Then
                 chR.sutakChk = "1"
             Else
                 chR.sutakChk = "0"

@@ -49,20 +49,16 @@ Module modExamInterface
     ''' </summary>
     Function MyProcessKill()
         Dim i, MyID As Integer
-        Dim My_Process() As Process
-        Dim frm As Form
+        Dim processes() As Process
 
         MyID = Process.GetCurrentProcess.Id
-        frm = Application.OpenForms("frmExamInterface")
 
-        My_Process = Process.GetProcessesByName("dorveLix")
+        processes = Process.GetProcessesByName("dorveLix")
 
-        Dim arrCount As Integer = My_Process.Count
-
-        For i = 0 To arrCount - 1
+        For i = 0 To processes.Count - 1
 
             Try
-                Dim myProcess As Process = My_Process(i)
+                Dim myProcess As Process = processes(i)
                 If myProcess.Id <> MyID Then
                     myProcess.Kill()
                 End If
@@ -78,11 +74,11 @@ Module modExamInterface
     ''' Returns True only when the dialog was shown and the saved setup then reads back with a valid
     ''' business number.
     ''' </summary>
-    Function examSetupShow(esR As modExamStructure.examSetupRecord) As Boolean
+    Function examSetupShow(setup As modExamStructure.examSetupRecord) As Boolean
 
         If frmExamSetup.firstSetting() = True Then
             frmExamSetup.ShowDialog()
-            If examSetupRead(esR) = True Then Return True
+            If examSetupRead(setup) = True Then Return True
         End If
 
         Return False
@@ -95,12 +91,12 @@ Module modExamInterface
     Sub formSelect()
         Dim frm As Form
         frm = Application.OpenForms("frmExamInterfaceType2")
-        If frm Is Nothing = False Then
+        If frm IsNot Nothing Then
             frm.Close()
             frm.Dispose()
         End If
         frm = Application.OpenForms("frmExamInterface")
-        If frm Is Nothing = False Then
+        If frm IsNot Nothing Then
             frm.Close()
             frm.Dispose()
         End If
@@ -168,24 +164,24 @@ Module modExamInterface
     ''' remaining fields stay unread.
     ''' </summary>
     Public Function examSetupRead(ByRef oesR As modExamStructure.examSetupRecord) As Boolean
-        Dim s1 As String
+        Dim stored As String
         oesR = New modExamStructure.examSetupRecord
         oesR.Saup = clientSetupRead("검진 Setup", "사업자")
         If Val(oesR.Saup) < 1 Then Return False
         oesR.autoAccept = clientSetupRead("검진 Setup", "자동접수")
         oesR.injukInfo = clientSetupRead("검진 Setup", "인적정보")
-        s1 = clientSetupRead("검진 Setup", "진료실")
+        stored = clientSetupRead("검진 Setup", "진료실")
         ' One stored value holds two fields, e.g. "05Y" gives Jinchal "05" and jinchalCheck "Y".
-        oesR.Jinchal = Left(s1, 2)
-        oesR.jinchalCheck = Mid(s1, 3, 1)
-        s1 = clientSetupRead("검진 Setup", "접수실특이사항")
+        oesR.Jinchal = Left(stored, 2)
+        oesR.jinchalCheck = Mid(stored, 3, 1)
+        stored = clientSetupRead("검진 Setup", "접수실특이사항")
         ' The first character is the flag and the trimmed rest is the text, e.g. "1 memo" gives
         ' "1" and "memo".
-        oesR.chamgoCheck = Left(s1, 1)
-        oesR.Chamgo = Trim(Mid(s1, 2))
-        s1 = clientSetupRead("검진 Setup", "진료접수시")
-        oesR.sayuCheck = Left(s1, 1)
-        oesR.Sayu = Trim(Mid(s1, 2))
+        oesR.chamgoCheck = Left(stored, 1)
+        oesR.Chamgo = Trim(Mid(stored, 2))
+        stored = clientSetupRead("검진 Setup", "진료접수시")
+        oesR.sayuCheck = Left(stored, 1)
+        oesR.Sayu = Trim(Mid(stored, 2))
         oesR.intfComputer = clientSetupRead("검진 Setup", "인터페이스컴퓨터이름")
         oesR.intfType = clientSetupRead("검진 Setup", "연동방식")
         ' Any value but "1" becomes "0", so formSelect only ever sees two kinds.
@@ -202,8 +198,8 @@ Module modExamInterface
     ''' Runs the setup dialog on its own instance and does not reread the setup afterwards.
     ''' </summary>
     Friend Sub examSetupShow()
-        Dim frmExamSetup As New frmExamSetup
-        If frmExamSetup.firstSetting() = True Then frmExamSetup.ShowDialog()
-        frmExamSetup = Nothing
+        Dim setupForm As New frmExamSetup
+        If setupForm.firstSetting() = True Then setupForm.ShowDialog()
+        setupForm = Nothing
     End Sub
 End Module

@@ -342,10 +342,10 @@ Module modExamStructure
     End Structure
 
     ' Edi Code record ---------------------------------------------------------------------
+    ''' <summary>
+    ''' labSeq is the only Integer field, and Initialize resets it to 0.
+    ''' </summary>
     Public Structure codRecord
-        ''' <summary>
-        ''' labSeq is the only Integer field, and Initialize resets it to 0.
-        ''' </summary>
         Public codFlg As String
         Public labCod As String
         Public labSeq As Integer
