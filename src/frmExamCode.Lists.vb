@@ -54,7 +54,8 @@ Partial Public Class frmExamCode
 
         SQL = " SELECT DISTINCT mc_code, mc_hmcode, mc_myung FROM mc "
         ' Val maps "1" to a name-contains search, "2" to an exact mc_hmcode match, and anything
-        ' else, including an empty string, to a lower bound on mc_code.
+        ' else, including an empty seekIndex, to a lower bound on mc_code. A blank seekCode adds no
+        ' filter; in the last case the list is then ordered by mc_hmcode.
         Select Case Val(seekIndex)
             Case 1  '// 한글
                 If Trim(seekCode) <> "" Then
@@ -275,7 +276,7 @@ Partial Public Class frmExamCode
     ''' one returns without any message. Callers that count sequence numbers still advance them,
     ''' which can leave gaps.
     ''' </summary>
-    Private Sub oneCodeInsert(ByVal ysCode As String, Optional ByVal inSave As String = "0", Optional ByVal mcCode As String = "", Optional ByVal mcMyung As String = "", Optional ByVal mcSeq As Integer = 0)
+    Private Sub oneCodeInsert(ByVal ysCode As String, Optional ByVal savedFlag As String = "0", Optional ByVal mcCode As String = "", Optional ByVal mcMyung As String = "", Optional ByVal mcSeq As Integer = 0)
         Dim SQL As String
         SQL = " SELECT j.ys_code, j.jk_ycode, j.jk_kormyung, s.ys_bucode FROM yj j, ys s "
         SQL = SQL & " WHERE j.ys_code = s.ys_code "
@@ -285,8 +286,8 @@ Partial Public Class frmExamCode
 
         With dt.Rows(0)
             Dim rec As codRecord = Nothing
-            Dim bugubn As String
-            bugubn = Trim(.Item("ys_bucode") & "")
+            Dim ysBucode As String
+            ysBucode = Trim(.Item("ys_bucode") & "")
             Select Case ExamIndex
                 Case 1 '// 단일일 경우
                     rec.codFlg = ExamIndex
@@ -329,7 +330,7 @@ Partial Public Class frmExamCode
 
             ' When the item's ys_bucode is "03" and subCodeInsert returns True, the item itself is
             ' not added. In mode 1 this branch is never taken.
-            Select Case Trim(bugubn)
+            Select Case Trim(ysBucode)
                 Case "03"
                     If ExamIndex <> 1 Then
                         If subCodeInsert(rec.labcod, rec.eleCod, rec.Nam, False) Then Exit Sub
@@ -344,12 +345,12 @@ Partial Public Class frmExamCode
                     spreadCodeInsert(rec.labSeq, rec.labcod, rec.Nam,
                                      rec.labSubcod, rec.eleCod, rec.Subcodnam,
                                      rec.codGub, rec.exmCod, rec.labSeq,
-                                     rec.labcod, rec.Nam, inSave)
+                                     rec.labcod, rec.Nam, savedFlag)
                 Case Else
                     spreadCodeInsert(rec.labSeq, rec.labcod, rec.eleCod, rec.Nam,
                                      rec.labSubcod, rec.Subcodnam,
                                      rec.exmCod, rec.labSeq,
-                                     rec.labcod, rec.eleCod, rec.Nam, inSave)
+                                     rec.labcod, rec.eleCod, rec.Nam, savedFlag)
             End Select
         End With
     End Sub

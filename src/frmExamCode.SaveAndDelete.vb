@@ -9,7 +9,7 @@ Partial Public Class frmExamCode
         If sprList.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) = -1 Then Exit Sub
 
         Dim sRow As Integer
-        Dim bCodNam As String = ""
+        Dim prevLabCod As String = ""
         Dim labCodIdx As Integer
         Dim cd As codRecord
 
@@ -21,7 +21,7 @@ Partial Public Class frmExamCode
                 ' Column 0 is filled only on the first row of a group, because spreadCodeInsert
                 ' blanks it when labSeq > 1. So the stored group is wiped once, just before its
                 ' first visible row is written again.
-                Dim tempCode = Trim(.Cells(sRow, 0).Value)
+                Dim groupCode = Trim(.Cells(sRow, 0).Value)
 
                 ' Hidden rows were removed with the Delete key while their 저장여부 was "1". They stay
                 ' in the grid only so that this pass deletes their stored row.
@@ -29,15 +29,15 @@ Partial Public Class frmExamCode
                     codeOneDelete(cd.labCod, cd.labSeq)
                 Else
 
-                    If Trim(tempCode) <> "" Then
-                        codeAllDelete(tempCode)
+                    If Trim(groupCode) <> "" Then
+                        codeAllDelete(groupCode)
                     End If
 
                     ' Sequence numbers are rebuilt from the grid order, not taken from the 순번
                     ' cell. The counter restarts whenever labCod differs from the previous visible
                     ' row, so rows A, A, A, B get 1, 2, 3, 1.
-                    If Trim(bCodNam) <> Trim(cd.labCod) Then
-                        bCodNam = Trim(cd.labCod)
+                    If Trim(prevLabCod) <> Trim(cd.labCod) Then
+                        prevLabCod = Trim(cd.labCod)
                         labCodIdx = 0
                     End If
 
@@ -524,43 +524,37 @@ Partial Public Class frmExamCode
 
     Private Sub txtSearch0_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch0.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim sColumn As String = CStr(cmbSearch0.SelectedValue(0))
+            Dim seekIndex As String = CStr(cmbSearch0.SelectedValue(0))
             Dim txtValue As String = Trim(txtSearch0.Text)
-            If sColumn = "0" Then
+            If seekIndex = "0" Then
                 txtValue = NumFormat(txtValue)
-            Else
-
             End If
-            ysList(sColumn, txtValue)
+            ysList(seekIndex, txtValue)
         End If
     End Sub
 
     Private Sub txtSearch1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim sColumn As String = CStr(cmbSearch1.SelectedValue(0))
+            Dim seekIndex As String = CStr(cmbSearch1.SelectedValue(0))
             Dim txtValue As String = Trim(txtSearch1.Text)
-            If sColumn = "0" Then
+            If seekIndex = "0" Then
                 txtValue = NumFormat(txtValue)
-            Else
-
             End If
 
-            mcList(sColumn, txtValue)
+            mcList(seekIndex, txtValue)
 
         End If
     End Sub
 
     Private Sub txtSearch2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch2.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim sColumn As String = CStr(cmbSearch2.SelectedValue(0))
+            Dim seekIndex As String = CStr(cmbSearch2.SelectedValue(0))
             Dim txtValue As String = Trim(txtSearch2.Text)
-            If sColumn = "0" Then
+            If seekIndex = "0" Then
                 txtValue = NumFormat(txtValue)
-            Else
-
             End If
 
-            codList(sColumn, txtValue)
+            codList(seekIndex, txtValue)
         End If
     End Sub
 
@@ -645,4 +639,4 @@ Partial Public Class frmExamCode
 
     End Sub
 
-End Class 'Form
+End Class

@@ -94,20 +94,20 @@ Partial Public Class frmExamCode
                 If Trim(seekCode) <> "" Then
                     ' Name search is a substring match. The input is escaped before it is placed
                     ' inside the quotes.
-                    strSQL = strSQL & " AND j.jk_kormyung LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(seekCode) & "%' "
+                    strSQL = strSQL & " AND j.jk_kormyung LIKE '%" & SqlText(seekCode) & "%' "
                 End If
                 strSQL = strSQL & " ORDER BY j.jk_kormyung ASC, j.ys_code ASC "
-            Case 2  '0 코드, 1 명칭
+            Case 2  '2 전산코드
                 If Trim(seekCode) <> "" Then
                     ' This is a start point, not an exact match. It lists every code at or after
                     ' the input in string order, so "B1" also brings "B10" and "C0".
-                    strSQL = strSQL & " AND j.jk_ycode >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(seekCode) & "' "
+                    strSQL = strSQL & " AND j.jk_ycode >= '" & SqlText(seekCode) & "' "
                 End If
                 strSQL = strSQL & " ORDER BY j.jk_ycode ASC, j.ys_code ASC "
             Case Else
                 If Trim(seekCode) <> "" Then
                     ' Same start-point rule as the computer code search, applied to ys_code.
-                    strSQL = strSQL & " AND j.ys_code >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(seekCode) & "' "
+                    strSQL = strSQL & " AND j.ys_code >= '" & SqlText(seekCode) & "' "
                 End If
                 strSQL = strSQL & " ORDER BY j.ys_code ASC "
         End Select

@@ -87,8 +87,7 @@ Partial Public Class frmExamInterfaceType2
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
 
-        Dim tabPage As String = tabExam.SelectedTab.Name
-        Select Case tabPage
+        Select Case tabExam.SelectedTab.Name
             Case "tabi검진대상자조회"
                 sprList0.Sheets(0).RowCount = 0
                 examLoadFromJinryo(True)
@@ -101,13 +100,13 @@ Partial Public Class frmExamInterfaceType2
     Private Sub examLoadFromJinryo(Optional notAutoAccept As Boolean = False, Optional resultOnly As Boolean = False)
 
 
-        Dim dtp As DateTime = dtpSymd.Value
-        Dim dtp1 As DateTime = dtpEymd.Value
+        Dim fromDate As DateTime = dtpSymd.Value
+        Dim toDate As DateTime = dtpEymd.Value
         Dim nProcess As String = "2"
 
         If Val(esR.Saup) < 1 Or Val(esR.Saup) > 4 Then Exit Sub
 
-        If dtp.ToString("yyyyMMdd") > dtp1.ToString("yyyyMMdd") Then
+        If fromDate.ToString("yyyyMMdd") > toDate.ToString("yyyyMMdd") Then
             If notAutoAccept = True Then
                 Msg("시작일자가 종료일자보다 큽니다.!!", MessageBoxButtons.OK, 1, "")
             End If
@@ -121,15 +120,15 @@ Partial Public Class frmExamInterfaceType2
             nProcess = "1"
         End If
 
-        Dim Fymd As String = dtp.ToString("yyyyMMdd")
-        Dim Lymd As String = dtp1.ToString("yyyyMMdd")
+        Dim Fymd As String = fromDate.ToString("yyyyMMdd")
+        Dim Lymd As String = toDate.ToString("yyyyMMdd")
 
         If resultOnly = False Then
-            Dim dtp2 As DateTime = New DateTime(dtp.Year, dtp.Month, 1)
+            Dim monthStart As DateTime = New DateTime(fromDate.Year, fromDate.Month, 1)
             Do
-                examListLoad(dtp2.ToString("yyyyMM"), Fymd, Lymd, nProcess, notAutoAccept)
-                dtp2 = dtp2.AddMonths(1)
-            Loop While dtp2.ToString("yyyyMMdd") <= dtp1.ToString("yyyyMMdd")
+                examListLoad(monthStart.ToString("yyyyMM"), Fymd, Lymd, nProcess, notAutoAccept)
+                monthStart = monthStart.AddMonths(1)
+            Loop While monthStart.ToString("yyyyMMdd") <= toDate.ToString("yyyyMMdd")
         End If
 
         If notAutoAccept = False Or resultOnly = True Then
@@ -141,10 +140,10 @@ Partial Public Class frmExamInterfaceType2
     Private Function examListLoad(Ym As String, Fymd As String, Lymd As String, nProcess As String, Optional notAutoAccept As Boolean = False) As Boolean
 
         Dim jrTbl As String = "jr" & Ym
-        If TableExists(WSREC.JinryoDir & esR.Saup, jrTbl) = False Then Return False
+        If TableExists(JinDB, jrTbl) = False Then Return False
 
         Dim jyTbl As String = "jy" & Ym
-        If TableExists(WSREC.JinryoDir & esR.Saup, jyTbl) = False Then Return False
+        If TableExists(JinDB, jyTbl) = False Then Return False
 
         examDeleteListLoad(Fymd, Lymd, jrTbl)
 
@@ -377,7 +376,7 @@ Partial Public Class frmExamInterfaceType2
 
     Private Function examResultLoad(Fymd As String, Lymd As String, nProcess As String, Optional notAutoAccept As Boolean = False) As Boolean
 
-        Dim chkDir As String = ""
+        Dim tblYm As String = ""
 
         If TableExists(WSREC.DBDir, "breport") = False Then Return False
 
@@ -403,7 +402,7 @@ Partial Public Class frmExamInterfaceType2
         For Each dR As DataRow In myDt.Rows
             Dim pinR As pinInfRecord = pinReadFromDR(dR)
 
-            If Trim(chkDir) <> Microsoft.VisualBasic.Left(pinR.acpDte, 6) Then
+            If Trim(tblYm) <> Microsoft.VisualBasic.Left(pinR.acpDte, 6) Then
                 chTbl = "ch" & Microsoft.VisualBasic.Left(pinR.acpDte, 6)
                 If TableExists(WSREC.DBDir, chTbl) = False Then Continue For
 
@@ -411,7 +410,7 @@ Partial Public Class frmExamInterfaceType2
                 If TableExists(WSREC.DBDir, laTbl) = False Then Continue For
 
 
-                chkDir = Microsoft.VisualBasic.Left(pinR.acpDte, 6)
+                tblYm = Microsoft.VisualBasic.Left(pinR.acpDte, 6)
             End If
 
 
@@ -568,7 +567,7 @@ Partial Public Class frmExamInterfaceType2
         tSql &= " '" & SqlText(prsR.chkDte) & "', '" & SqlText(prsR.tranFlg) & "', '" & SqlText(prsR.tranDtm) & "' ) "
         My_EXECUTE(myCon, tSql, "exam")
 
-        'odr_sub update
+        'pslinf update: mark this order line's result as sent (pslocsodrnum = 'S')
         tSql = " UPDATE pslinf SET "
         tSql &= " pslocsodrnum = 'S' "
         tSql &= " WHERE pslacpdte = '" & SqlText(prsR.acpDte) & "' "
@@ -860,8 +859,7 @@ Partial Public Class frmExamInterfaceType2
 
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
 
-        Dim tabPage As String = tabExam.SelectedTab.Name
-        Select Case tabPage
+        Select Case tabExam.SelectedTab.Name
             Case "tabi검진대상자조회"
                 examListSend()
                 sprList0.Sheets(0).RowCount = 0
@@ -881,7 +879,7 @@ Partial Public Class frmExamInterfaceType2
 
         Dim jrTbl As String = ""
         Dim jyTbl As String = ""
-        Dim ckDir As String = ""
+        Dim tblYm As String = ""
         With sprList0.Sheets(0)
             For ii As Integer = 0 To .RowCount - 1
 
@@ -890,14 +888,14 @@ Partial Public Class frmExamInterfaceType2
                 If TypeOf (.Cells(ii, 0).Tag) Is pinInfRecord Then
                     Dim pinR As pinInfRecord = .Cells(ii, 0).Tag
 
-                    If ckDir <> Microsoft.VisualBasic.Left(pinR.acpDte, 6) Then
+                    If tblYm <> Microsoft.VisualBasic.Left(pinR.acpDte, 6) Then
                         jrTbl = "jr" & Microsoft.VisualBasic.Left(pinR.acpDte, 6)
                         If TableExists(JinDB, jrTbl) = False Then Continue For
 
                         jyTbl = "jy" & Microsoft.VisualBasic.Left(pinR.acpDte, 6)
                         If TableExists(JinDB, jyTbl) = False Then Continue For
 
-                        ckDir = Microsoft.VisualBasic.Left(pinR.acpDte, 6)
+                        tblYm = Microsoft.VisualBasic.Left(pinR.acpDte, 6)
                     End If
 
                     pinInfInsert(pinR, jrTbl)
@@ -958,15 +956,13 @@ Partial Public Class frmExamInterfaceType2
     Private Function chartChangeSeek(sRow As Integer, inKey As String) As Boolean
 
         chartChangeSeek = True
-        Dim inData As String
 
         With sprList1.Sheets(0)
             For ii As Integer = sRow + 1 To .RowCount - 1
                 If .Cells(ii, .Columns("C").Index).Value = False Then Continue For
                 If TypeOf (.Cells(ii, 0).Tag) Is prsInfRecord Then
                     Dim prsR As prsInfRecord = .Cells(ii, 0).Tag
-                    inData = Trim(prsR.acpDte & prsR.exmNum & prsR.ocmNum)
-                    If inKey = inData Then
+                    If inKey = Trim(prsR.acpDte & prsR.exmNum & prsR.ocmNum) Then
                         chartChangeSeek = False
                         Exit For
                     End If
